@@ -1,0 +1,108 @@
+Partial Public Class frmAbout
+
+    Private formRegion As Rectangle
+
+    Public Sub New()
+        InitializeComponent()
+        AddHandler Load, AddressOf frmAbout_Load
+    End Sub
+
+    ' 모바일 스타일의 UI 구현 시작...
+
+    '창 이동
+    Private Sub MoveForm()
+        modResize.ReleaseCapture()
+        ' 161 is WM_NCLBUTTONDOWN and 2 is HTCAPTION, so the window treats the press as one on its
+        ' caption and runs its own drag loop. Capture is released first so the clicked control
+        ' does not keep the mouse.
+        modResize.SendMessage(Me.Handle, 161, 2, 0)
+    End Sub
+
+    '창 크기조절
+    Private Sub ResizeForm(ByVal direction As modResize.ResizeDirection)
+        ' -1 marks a direction with no mapping, and then no message is sent. 10 to 17 are the
+        ' border hit-test codes; for example, 17 drags the bottom-right corner.
+        Dim param As Integer = -1
+        Select Case direction
+            Case ResizeDirection.Left
+                param = 10
+            Case ResizeDirection.Right
+                param = 11
+            Case ResizeDirection.Bottom
+                param = 15
+            Case ResizeDirection.Bottom_Left
+                param = 16
+            Case ResizeDirection.Bottom_Right
+                param = 17
+            Case ResizeDirection.Top
+                param = 12
+            Case ResizeDirection.Top_Left
+                param = 13
+            Case ResizeDirection.Top_Rigth
+                param = 14
+        End Select
+        If param <> -1 Then
+            modResize.ReleaseCapture()
+            modResize.SendMessage(Me.Handle, 161, param, 0)
+        End If
+    End Sub
+
+    '타이틀바 마우스 다운
+    Private Sub panTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panTitle.MouseDown
+        ' A maximized window is not dragged.
+        If e.Button = Windows.Forms.MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
+            MoveForm()
+        End If
+    End Sub
+
+    '타이틀바 닫기 버튼
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    '타이틀바 최소화 버튼
+    Private Sub btnMinimize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMinimize.Click
+        Me.WindowState = FormWindowState.Minimized
+    End Sub
+
+    ' 폼 모서리에 그림자 효과 적용
+    Protected Overrides ReadOnly Property CreateParams As System.Windows.Forms.CreateParams
+        Get
+            Dim cp As CreateParams = MyBase.CreateParams
+            If OSFeature.IsPresent(SystemParameter.DropShadow) Then
+                ' &H20000 is CS_DROPSHADOW. It is a class style, so it only takes effect when the
+                ' handle is created.
+                cp.ClassStyle = cp.ClassStyle Or &H20000
+            End If
+            Return cp
+        End Get
+    End Property
+
+    ' 모바일 스타일의 UI 구현 끝...
+
+    ' 닫기 버튼 클릭
+    Private Sub btnCloseForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseForm.Click
+        Me.Close()
+    End Sub
+
+    Private Sub labTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles labTitle.Click
+
+    End Sub
+
+    Private Sub labTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles labTitle.MouseDown
+        If e.Button = Windows.Forms.MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
+            MoveForm()
+        End If
+    End Sub
+
+    ' 홈페이지 링크
+    Private Sub linkHomepage_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkHomepage.LinkClicked
+        ' The address opened is the label text itself, so editing the text changes the target.
+        System.Diagnostics.Process.Start(linkHomepage.Text)
+    End Sub
+
+    ' 창 경계를 강조
+    Private Sub frmAbout_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        ControlPaint.DrawBorder(e.Graphics, formRegion, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid)
+    End Sub
+End Class
