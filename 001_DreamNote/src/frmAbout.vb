@@ -7,6 +7,11 @@ Partial Public Class frmAbout
         AddHandler Load, AddressOf frmAbout_Load
     End Sub
 
+    Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        formRegion = New Rectangle(0, 0, Me.Width, Me.Height)
+        labInfo.Text = My.Application.Info.Title & " " & My.Application.Info.Version.ToString(2)
+    End Sub
+
     ' 모바일 스타일의 UI 구현 시작...
 
     '창 이동

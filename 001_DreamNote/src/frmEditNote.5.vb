@@ -639,6 +639,13 @@ Partial Public Class frmEditNote
         pannav.Invalidate()
     End Sub
 
+    Private Sub frmEditNote_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        formRegion = New Rectangle(0, 0, Me.Width, Me.Height)
+        panControls.Invalidate()
+        pannav.Invalidate()
+        Me.Invalidate()
+    End Sub
+
     Private Sub frmEditNote_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ControlPaint.DrawBorder(e.Graphics, formRegion, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid)
     End Sub

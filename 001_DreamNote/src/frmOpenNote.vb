@@ -16,6 +16,13 @@ Public Class frmOpenNote
         AddHandler Me.Load, AddressOf frmOpenNote_Load
     End Sub
 
+    Private Sub frmOpenNote_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        SetToolTips()
+        cboMultipleNumber.SelectedIndex = 2
+        If isCloud Then btnSharedCloud.PerformClick()
+        If thisCommandItemsCount > 0 Then openNoteFileByCommandLines()
+    End Sub
+
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         ' Enter is handled here so it never reaches the focused control. With the card panel open,
         ' Yes starts multiple choice, No starts subjective and Cancel does nothing. When multiple

@@ -18,6 +18,22 @@ Public Class frmmain
         AddHandler Load, AddressOf frmmain_Load
     End Sub
 
+    Private Sub frmmain_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Directory.CreateDirectory(dirResource)
+        SetToolTips()
+        formRegion = New Rectangle(0, 0, Me.Width, Me.Height)
+        labVer.Text = My.Application.Info.Version.ToString(2)
+        If getPref("saveusername") = "yes" Then
+            chkSaveUsername.Checked = True
+            txtid.Text = getPref("savedusername")
+        End If
+        AddHandler downloadClient.DownloadProgressChanged, AddressOf downloadClient_ProgressChanged
+        AddHandler downloadClient.DownloadFileCompleted, AddressOf downloadClient_DownloadCompleted
+        thisCommandItems = My.Application.CommandLineArgs.ToArray
+        thisCommandItemsCount = thisCommandItems.Length
+        wb.Navigate("http://app.studyvendor.example/win/notice.php")
+    End Sub
+
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Select Case (keyData)
             Case Keys.F1
