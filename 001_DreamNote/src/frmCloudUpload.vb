@@ -106,7 +106,7 @@ Public Class frmCloudUpload
                     uploadPostString = "token=" & sToken & "&cloudhash=" & uploadCloudHash & "&uploadtype=" & uploadType & "&notetitle=" & queueUploadList(uploadIndex, 0) & "&groupcount=" & queueUploadList(uploadIndex, 1) & "&notetype=" & queueUploadList(uploadIndex, 3)
 
                     '업로드
-                    wReq = System.Net.HttpWebRequest.Create(sRequestId)
+                    wReq = System.Net.HttpWebRequest.Create(sFinalUrl)
                     wReq.ContentType = "multipart/form-data; boundary=" & boundary
                     wReq.Method = "POST"
                     wReq.CookieContainer = wCookie

@@ -4,6 +4,8 @@
 Public Class frmWeb
 
     Public Sub navPage(ByVal url As String)
+        ' 메인 페이지의 dreamnote:// 링크는 주소만 넘어오므로 http로 연다.
+        If Not url.Contains("://") Then url = "http://" & url
         wb.Navigate(url)
     End Sub
 

@@ -395,6 +395,7 @@ Public Class frmmain
                     ElseIf outcome.StartsWith("old:update") Then
                         MsgBox(seperated(1), vbInformation, "새 버전 알림")
                         Dim sw As New IO.StreamWriter(Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\updater.ini", False)
+                        sw.NewLine = vbCrLf
                         sw.WriteLine("exe=DreamNoteUpdate.exe")
                         sw.WriteLine("url=" & seperated(2))
                         sw.WriteLine("msg=다운로드가 진행되는 동안 인터넷 연결을 유지하고 잠시만 기다려 주세요.")

@@ -1,0 +1,102 @@
+#!/usr/bin/env bash
+# DreamNote and its updater under Mono: install, build, test and start (see README.md).
+#   bash run.sh test               install what is missing, build everything, run all tests
+#   bash run.sh start [note ...]   start DreamNote as a user runs it, with the stand-ins of stubs/
+#   bash run.sh updater            start the updater with the updater.ini in the Personal folder
+set -euo pipefail
+cd "$(dirname "$0")"
+top=$(pwd)
+out=$top/out
+export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit
+runner=$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+
+install() {
+    local need=""
+    for p in mono-complete xvfb libgdiplus fonts-nanum xdg-utils xdotool imagemagick openssl ca-certificates curl gcc python3; do
+        dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
+    done
+    if [ -n "$need" ]; then
+        apt-get update
+        DEBIAN_FRONTEND=noninteractive apt-get install -y $need
+    fi
+}
+
+build() {
+    mkdir -p "$out"
+    dotnet build 001_DreamNote/src/DreamNote.vbproj -o "$out" -nologo -v q
+    dotnet build 002_updater/src/updater.csproj -o "$out" -nologo -v q
+    gcc -shared -fPIC -o "$out/libuser32.so" stubs/user32/user32.c
+    mcs -target:library -out:"$out/mono-webkit.dll" -r:/usr/lib/mono/4.5/Mono.WebBrowser.dll \
+        -r:System.Windows.Forms.dll stubs/mono-webkit/WebBrowser.cs
+}
+
+# the service stand-in: hosts, certificate, server on ports 80 and 40000
+service() {
+    bash stubs/service/setup.sh
+}
+
+# every test method alone in its own runner process: the program keeps its state in modules and
+# default form instances
+run_tests() {
+    local passed=0 failed=0 dir name
+    for proj in 001_DreamNote/tests/DreamNote.Tests.vbproj 002_updater/tests/updater.Tests.csproj; do
+        dir=$out/tests/$(basename "$proj" | sed 's/\.[a-z]*proj$//')
+        dotnet build "$proj" -o "$dir" -nologo -v q
+        cp "$out/libuser32.so" "$out/mono-webkit.dll" "$dir/"
+        for name in $(python3 - "$(dirname "$proj")" <<'PY'
+import re, sys, pathlib
+for f in sorted(pathlib.Path(sys.argv[1]).glob("*.[cv][sb]")):
+    text = f.read_text(encoding="utf-8")
+    ns = re.search(r"^\s*namespace\s+([\w.]+)", text, re.M | re.I)
+    ns = ns.group(1) if ns else "DreamNote.Tests"
+    cls = None
+    for line in text.splitlines():
+        m = re.match(r"\s*public\s+(?:partial\s+)?class\s+(\w+)", line, re.I)
+        if m: cls = m.group(1)
+        m = re.match(r"\s*(?:<Fact[^>]*>|\[Fact[^\]]*\])?\s*public\s+(?:async\s+)?(?:sub|void|task)\s+(\w+)", line, re.I)
+        if m and cls and fact: print(f"{ns}.{cls}.{m.group(1)}")
+        fact = bool(re.search(r"<Fact|\[Fact", line))
+PY
+        ); do
+            if timeout 300 mono "$runner" "$dir/$(basename "$proj" | sed 's/proj$/dll/; s/\.[a-z]*dll$/.dll/')" \
+                    -method "$name" -noshadow -parallel none > "$dir/last.log" 2>&1 \
+                    && grep -q "Total: 1, Errors: 0, Failed: 0" "$dir/last.log"; then
+                passed=$((passed + 1)); echo "PASS $name"
+            else
+                failed=$((failed + 1)); echo "FAIL $name"; cat "$dir/last.log"
+            fi
+        done
+    done
+    echo "$passed passed, $failed failed"
+    [ "$failed" -eq 0 ]
+}
+
+case "${1:-}" in
+    test)
+        install
+        build
+        service
+        xvfb-run -a -s "-screen 0 1280x1024x24" bash "$0" _tests
+        ;;
+    _tests)
+        run_tests
+        ;;
+    start)
+        shift
+        install
+        build
+        service
+        if [ -n "${DISPLAY:-}" ]; then mono "$out/DreamNote.exe" "$@"
+        else xvfb-run -a -s "-screen 0 1280x1024x24" mono "$out/DreamNote.exe" "$@"; fi
+        ;;
+    updater)
+        install
+        build
+        if [ -n "${DISPLAY:-}" ]; then mono "$out/updater.exe"
+        else xvfb-run -a -s "-screen 0 1280x1024x24" mono "$out/updater.exe"; fi
+        ;;
+    *)
+        sed -n '2,5p' "$0"
+        exit 2
+        ;;
+esac
