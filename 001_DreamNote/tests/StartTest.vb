@@ -1,4 +1,3 @@
-Imports DreamNote.My
 
 Public Class StartTest
     <Fact>
