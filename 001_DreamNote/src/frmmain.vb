@@ -402,7 +402,7 @@ Public Class frmmain
                         sw.WriteLine("text=드림노트 새 버전의 파일 다운로드 중...")
                         sw.Close()
                         Try
-                            Process.Start(Application.StartupPath & "\updater.exe")
+                            Process.Start(IO.Path.Combine(Application.StartupPath, "updater.exe"))
                             End
                         Catch ex As Exception
                             MsgBox("자동 업데이트 프로그램을 찾지 못하였습니다. http://app.studyvendor.example/ 에서 새로운 버전을 다운로드해 주세요." & vbNewLine & ex.ToString, vbCritical, "자동 업데이트 실패")

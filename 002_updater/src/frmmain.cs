@@ -61,6 +61,13 @@ namespace updater
             }
         }
 
+        void client_ProgressChanged(object sender, DownloadProgressChangedEventArgs e)
+        {
+            pbar.Value = e.ProgressPercentage;
+            labprogress.Text = (e.BytesReceived / 1024) + "/" + (e.TotalBytesToReceive / 1024) + " KB";
+            TaskbarManager.Instance.SetProgressValue(e.ProgressPercentage, 100);
+        }
+
         void client_DownloadCompleted(object sender, AsyncCompletedEventArgs e)
         {
             try
