@@ -219,8 +219,9 @@ Public Class frmCloudUpload
         rStreamReader.Close()
         res.Close()
 
-        ' After each reply the queue moves on, and the dialog finishes once the index reaches the
-        ' count.
+        ' After an error the dialog is already closed and the queue stops; after any other reply
+        ' it moves on, and the dialog finishes once the index reaches the count.
+        If sTokens(0) = "error" Then Exit Sub
         uploadIndex = uploadIndex + 1
         If uploadIndex = queueUploadListCount Then
             Call finishedUpload()

@@ -988,11 +988,12 @@ Public Class frmOpenNote
                             fm.addQueue(spliR(i))
                         Next
                         fm.setPath(.SelectedPath)
+                        queueSavedPathCount = 0
                         fm.startQueue()
-                        fm.ShowDialog()
-                        ' One saved path is read back from queueSavedPath per requested item, and
-                        ' each is added to the list.
-                        queueSavedPathCount = spliR.Length
+                        ' An error in startQueue has already closed (and disposed) the form.
+                        If Not fm.IsDisposed Then fm.ShowDialog()
+                        ' The saved paths are added to the list only when the whole queue was
+                        ' saved (finishedDownload sets queueSavedPathCount).
                         For i = 0 To queueSavedPathCount - 1
                             setNoteInfo(queueSavedPath(i))
                         Next

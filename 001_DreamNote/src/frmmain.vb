@@ -496,7 +496,7 @@ Public Class frmmain
         If e.Cancelled OrElse e.Error IsNot Nothing Then
             Return
         End If
-        picCustomLogo.Image = Image.FromFile(customLogoPath)
+        picCustomLogo.Image = Image.FromFile(customLogoPath.Replace("\"c, Path.DirectorySeparatorChar))
         MY_customlogo = picCustomLogo.Image
     End Sub
 

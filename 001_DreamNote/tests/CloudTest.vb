@@ -1,0 +1,102 @@
+Imports System.Text.RegularExpressions
+
+Public Class CloudTest
+    Implements IDisposable
+
+    ''' <summary>Forms left open would be finalized at the runner's exit, where Mono's layout fails.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>A small card note with two questions, in a new file under folder.</summary>
+    Friend Shared Function WriteNote(ByVal folder As String, ByVal title As String) As String
+        Dim notePath As String = Path.Combine(folder, Guid.NewGuid().ToString("N").Substring(0, 8) & ".dnt")
+        File.WriteAllText(notePath, "<dreamnote><scriptver>1.0</scriptver><type>card</type><author>김하늘</author><title>" & title &
+                          "</title><resources></resources><group type=""blank""><question><text>one</text></question><answer><item><text>하나</text></item></answer></group>" &
+                          "<group type=""blank""><question><text>two</text></question><answer><item><text>둘</text></item></answer></group></dreamnote>")
+        Return notePath
+    End Function
+
+    Private Shared Function NewFolder() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "dn-cloud-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>Signs the student in and opens frmOpenNote with the notes listed.</summary>
+    Private Shared Function OpenWithNotes(ByVal ParamArray notes() As String) As frmOpenNote
+        AnswerMessages(DialogResult.OK)
+        SignInTest.SignIn(SignInTest.ShowMain(), "student@example.com", "dream1234")
+        Dim open As frmOpenNote = MyProject.Forms.frmOpenNote
+        open.Show()
+        For Each note As String In notes
+            open.setNoteInfo(note)
+        Next
+        Messages.Clear()
+        Return open
+    End Function
+
+    ''' <summary>What wb_Navigating does with an openhash link once the folder is chosen.</summary>
+    Private Shared Sub Download(ByVal open As frmOpenNote, ByVal folder As String, ByVal ParamArray hashes() As String)
+        Using fm As New frmCloudDownload
+            For Each h As String In hashes
+                fm.addQueue(h)
+            Next
+            fm.setPath(folder)
+            queueSavedPathCount = 0
+            fm.startQueue()
+            If Not fm.IsDisposed Then fm.ShowDialog()
+            For i = 0 To queueSavedPathCount - 1
+                open.setNoteInfo(queueSavedPath(i))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NotesUploadedToSharedCloudDownloadAgainIntoTheList()
+        Dim folder As String = NewFolder()
+        Dim titles() As String = {"올림 " & Guid.NewGuid().ToString("N"), "올림 " & Guid.NewGuid().ToString("N")}
+        Dim notes() As String = {WriteNote(folder, titles(0)), WriteNote(folder, titles(1))}
+        Dim open As frmOpenNote = OpenWithNotes(notes)
+        open.wb.Navigate("dreamnote://cloud/upload/cloud-notes.example/" & Uri.EscapeDataString("3학년 영어 단어") & "/a1b2c3d4e5f60718")
+        Assert.True(WaitFor(Function() open.panUpload.Visible))
+        open.btnUpload.PerformClick()
+        Assert.Equal({"업로드가 모두 완료되었습니다."}, Messages)
+
+        Dim page As String
+        Using wc As New CookieWebClient
+            wc.CookieContainer = wCookie
+            wc.Encoding = Text.Encoding.UTF8
+            page = wc.DownloadString("https://app.studyvendor.example:40000/cloud/")
+        End Using
+        Dim hashes() As String = titles.Select(Function(t) Regex.Match(page, "openhash/(\w+)"">" & t & "<").Groups(1).Value).ToArray()
+        Dim back As String = NewFolder()
+        Download(open, back, hashes)
+        Assert.Contains("노트 다운로드 및 저장이 완료되었습니다.", Messages(1))
+        For i = 0 To 1
+            Assert.Equal(File.ReadAllBytes(notes(i)), File.ReadAllBytes(Path.Combine(back, Path.GetFileName(notes(i)))))
+            Assert.Equal(titles(i), open.lvlist.Items(2 + i).Text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DownloadOfUnknownNoteSaysSo()
+        Dim open As frmOpenNote = OpenWithNotes()
+        Download(open, NewFolder(), "0123456789abcdef")
+        Assert.Equal({"서버에 파일이 없습니다."}, Messages)
+        Assert.Equal(0, open.lvlist.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub UploadToClosedCloudIsRefused()
+        Dim folder As String = NewFolder()
+        Dim open As frmOpenNote = OpenWithNotes(WriteNote(folder, "마감 1"), WriteNote(folder, "마감 2"))
+        open.wb.Navigate("dreamnote://cloud/upload/cloud-notes.example/x/b2c3d4e5f6071829")
+        Assert.True(WaitFor(Function() open.panUpload.Visible))
+        open.btnUpload.PerformClick()
+        WaitFor(Function() False, 2) ' the queue must not go on after the error
+        Assert.Equal({"이 클라우드에 업로드 할 권한이 없습니다."}, Messages)
+    End Sub
+End Class
