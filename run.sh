@@ -42,7 +42,8 @@ run_tests() {
     for proj in 001_DreamNote/tests/DreamNote.Tests.vbproj 002_updater/tests/updater.Tests.csproj; do
         dir=$out/tests/$(basename "$proj" | sed 's/\.[a-z]*proj$//')
         dotnet build "$proj" -o "$dir" -nologo -v q
-        cp "$out/libuser32.so" "$out/mono-webkit.dll" "$dir/"
+        # the runner beside the tests too: the program reads template/ beside the running exe
+        cp "$out/libuser32.so" "$out/mono-webkit.dll" "$(dirname "$runner")"/* "$dir/"
         for name in $(python3 - "$(dirname "$proj")" <<'PY'
 import re, sys, pathlib
 for f in sorted(pathlib.Path(sys.argv[1]).glob("*.[cv][sb]")):
@@ -58,7 +59,7 @@ for f in sorted(pathlib.Path(sys.argv[1]).glob("*.[cv][sb]")):
         fact = bool(re.search(r"<Fact|\[Fact", line))
 PY
         ); do
-            if timeout 300 mono "$runner" "$dir/$(basename "$proj" | sed 's/proj$/dll/; s/\.[a-z]*dll$/.dll/')" \
+            if timeout 300 mono "$dir/xunit.console.exe" "$dir/$(basename "$proj" | sed 's/proj$/dll/; s/\.[a-z]*dll$/.dll/')" \
                     -method "$name" -noshadow -parallel none > "$dir/last.log" 2>&1 \
                     && grep -q "Total: 1, Errors: 0, Failed: 0" "$dir/last.log"; then
                 passed=$((passed + 1)); echo "PASS $name"
