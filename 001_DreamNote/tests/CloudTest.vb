@@ -1,14 +1,7 @@
 Imports System.Text.RegularExpressions
 
 Public Class CloudTest
-    Implements IDisposable
-
-    ''' <summary>Forms left open would be finalized at the runner's exit, where Mono's layout fails.</summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
-    End Sub
+    Inherits FormsTest
 
     ''' <summary>A small card note with two questions, in a new file under folder.</summary>
     Friend Shared Function WriteNote(ByVal folder As String, ByVal title As String) As String
@@ -28,7 +21,7 @@ Public Class CloudTest
     ''' <summary>Signs the student in and opens frmOpenNote with the notes listed.</summary>
     Private Shared Function OpenWithNotes(ByVal ParamArray notes() As String) As frmOpenNote
         AnswerMessages(DialogResult.OK)
-        SignInTest.SignIn(SignInTest.ShowMain(), "student@example.com", "dream1234")
+        SignIn(ShowMain(), "student@example.com", "dream1234")
         Dim open As frmOpenNote = MyProject.Forms.frmOpenNote
         open.Show()
         For Each note As String In notes

@@ -1,30 +1,7 @@
 Imports System.Net
 
 Public Class SignInTest
-    Implements IDisposable
-
-    ''' <summary>Forms left open would be finalized at the runner's exit, where Mono's layout fails.</summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
-    End Sub
-
-    ''' <summary>The main window, shown; Load took the test runner's own arguments as note files.</summary>
-    Friend Shared Function ShowMain() As frmmain
-        Dim main As frmmain = MyProject.Forms.frmmain
-        main.Show()
-        thisCommandItemsCount = 0
-        Return main
-    End Function
-
-    ''' <summary>Signs in through the sign-in panel and waits until the reply is handled.</summary>
-    Friend Shared Sub SignIn(ByVal main As frmmain, ByVal id As String, ByVal pw As String)
-        main.txtid.Text = id
-        main.txtpw.Text = pw
-        main.btnLogIn.PerformClick()
-        Assert.True(WaitFor(Function() Not main.panLoading.Visible))
-    End Sub
+    Inherits FormsTest
 
     ''' <summary>A paid period for the teacher's account, recorded by the test itself.</summary>
     Private Shared Sub PayTeacher()

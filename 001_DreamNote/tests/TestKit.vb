@@ -40,6 +40,28 @@ Module TestKit
         Return True
     End Function
 
+    ''' <summary>Raises a control's event as its own input handling does: onEvent is OnClick, OnMouseDown, OnLinkClicked...</summary>
+    Public Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The main window, shown; Load took the test runner's own arguments as note files.</summary>
+    Public Function ShowMain() As frmmain
+        Dim main As frmmain = MyProject.Forms.frmmain
+        main.Show()
+        thisCommandItemsCount = 0
+        Return main
+    End Function
+
+    ''' <summary>Signs in through the sign-in panel and waits until the reply is handled.</summary>
+    Public Sub SignIn(ByVal main As frmmain, ByVal id As String, ByVal pw As String)
+        main.txtid.Text = id
+        main.txtpw.Text = pw
+        main.btnLogIn.PerformClick()
+        Assert.True(WaitFor(Function() Not main.panLoading.Visible))
+    End Sub
+
     ''' <summary>A test's own call to the service stand-in (a path under /stub/).</summary>
     Public Function Stub(ByVal pathAndQuery As String) As String
         Using wc As New WebClient
@@ -48,3 +70,17 @@ Module TestKit
         End Using
     End Function
 End Module
+
+''' <summary>
+''' Test classes that leave forms open: they are disposed after each test, since forms left open would be
+''' finalized at the runner's exit, where Mono's layout fails.
+''' </summary>
+Public MustInherit Class FormsTest
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+    End Sub
+End Class

@@ -26,20 +26,13 @@ Public Class TestRunTest
             "</question><answer>" & items & "<description><text></text></description></answer></group>"
     End Function
 
-    Private Sub SignIn()
-        Dim main As frmmain = MyProject.Forms.frmmain
-        main.Show()
-        ' the runner's own arguments are no note files
-        thisCommandItemsCount = 0
-        main.txtid.Text = "teacher@example.com"
-        main.txtpw.Text = "teach5678"
-        main.btnLogIn.PerformClick()
-        Assert.True(WaitFor(Function() MY_hash <> ""))
+    Private Sub SignInTeacher()
+        SignIn(ShowMain(), "teacher@example.com", "teach5678")
     End Sub
 
     ''' <summary>Signs in, lists a mix note of the groups in frmOpenNote and starts it in note order.</summary>
     Private Function StartMixTest(ByVal ParamArray groups() As String) As frmTest
-        SignIn()
+        SignInTeacher()
         Dim file As String = Path.Combine(dir, "mix.dnt")
         IO.File.WriteAllText(file, Note("mix", groups))
         Dim open As frmOpenNote = MyProject.Forms.frmOpenNote
@@ -55,7 +48,7 @@ Public Class TestRunTest
     <Fact>
     Public Sub OpenNoteListsCardNoteAndStartsItsTest()
         AnswerMessages(DialogResult.OK)
-        SignIn()
+        SignInTeacher()
         Dim file As String = Path.Combine(dir, "cards.dnz")
         NOTE_save(Note("card", Group("blank", "사과", "imgA", "Apple"), Group("blank", "배", "", "Pear"), Group("blank", "자두", "", "Plum")), file, True)
         Dim open As frmOpenNote = MyProject.Forms.frmOpenNote
