@@ -50,18 +50,20 @@ for f in sorted(pathlib.Path(sys.argv[1]).glob("*.[cv][sb]")):
     text = f.read_text(encoding="utf-8")
     ns = re.search(r"^\s*namespace\s+([\w.]+)", text, re.M | re.I)
     ns = ns.group(1) if ns else "DreamNote.Tests"
-    cls = None
+    cls, fact = None, False
     for line in text.splitlines():
         m = re.match(r"\s*public\s+(?:partial\s+)?class\s+(\w+)", line, re.I)
         if m: cls = m.group(1)
-        m = re.match(r"\s*(?:<Fact[^>]*>|\[Fact[^\]]*\])?\s*public\s+(?:async\s+)?(?:sub|void|task)\s+(\w+)", line, re.I)
-        if m and cls and fact: print(f"{ns}.{cls}.{m.group(1)}")
-        fact = bool(re.search(r"<Fact|\[Fact", line))
+        if re.search(r"[<\[](Fact|Theory)\b", line): fact = True
+        m = re.match(r"\s*(?:<(?:Fact|Theory)[^>]*>)?\s*public\s+(?:async\s+)?(?:sub|void|task)\s+(\w+)", line, re.I)
+        if m:
+            if cls and fact: print(f"{ns}.{cls}.{m.group(1)}")
+            fact = False
 PY
         ); do
             if timeout 300 mono "$dir/xunit.console.exe" "$dir/$(basename "$proj" | sed 's/proj$/dll/; s/\.[a-z]*dll$/.dll/')" \
                     -method "$name" -noshadow -parallel none > "$dir/last.log" 2>&1 \
-                    && grep -q "Total: 1, Errors: 0, Failed: 0" "$dir/last.log"; then
+                    && grep -qE "Total: [1-9][0-9]*, Errors: 0, Failed: 0" "$dir/last.log"; then
                 passed=$((passed + 1)); echo "PASS $name"
             else
                 failed=$((failed + 1)); echo "FAIL $name"; cat "$dir/last.log"
