@@ -8,7 +8,7 @@ cd "$(dirname "$0")"
 top=$(pwd)
 out=$top/out
 export MONO_IOMAP=all MONO_BROWSER_ENGINE=webkit
-runner=$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 
 install() {
     local need=""
