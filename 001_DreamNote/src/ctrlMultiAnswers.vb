@@ -84,7 +84,7 @@ Public Class ctrlMultiAnswers
         Dim item As New ctrlMultiAnswersItem
         With item
             ' The name is the key that Remove(name) and the event handlers use to find this row.
-            .Name = "item" + CStr(flpListBox.Controls.Count + 1)
+            .Name = "item" + Guid.NewGuid().ToString("N")
         End With
         AddHandler item.btnDeleteAnswer.Click, AddressOf btnDeleteClicked
         AddHandler item.txtAnswer.KeyDown, AddressOf textBoxKeyDowned
@@ -106,7 +106,7 @@ Public Class ctrlMultiAnswers
 
         Dim item As New ctrlMultiAnswersItem
         With item
-            .Name = "item" + CStr(flpListBox.Controls.Count + 1)
+            .Name = "item" + Guid.NewGuid().ToString("N")
             ' text must not be Nothing; ToString would throw.
             .txtAnswer.Text = text.ToString
         End With
@@ -127,7 +127,7 @@ Public Class ctrlMultiAnswers
 
         Dim item As New ctrlMultiAnswersItem
         With item
-            .Name = "item" + CStr(flpListBox.Controls.Count + 1)
+            .Name = "item" + Guid.NewGuid().ToString("N")
             .txtAnswer.Text = text.ToString
             .txtAnswer.Tag = tag.ToString
         End With
@@ -149,7 +149,7 @@ Public Class ctrlMultiAnswers
 
         Dim item As New ctrlMultiAnswersItem
         With item
-            .Name = "item" + CStr(flpListBox.Controls.Count + 1)
+            .Name = "item" + Guid.NewGuid().ToString("N")
             .txtAnswer.Text = text.ToString
             .chkRight.Checked = checked
         End With

@@ -39,7 +39,7 @@ Partial Class ctrlMultiChoicesItem
         Me.panTable.ColumnCount = 2
         Me.panTable.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
         Me.panTable.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle)
-        Me.panTable.Controls.Add(Me.panFlowable, 0, 0)
+        Me.panTable.Controls.Add(Me.panFlowable, 1, 0)
         Me.panTable.Controls.Add(Me.labNumber, 0, 0)
         Me.panTable.Location = New System.Drawing.Point(0, 0)
         Me.panTable.Name = "panTable"

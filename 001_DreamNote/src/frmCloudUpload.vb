@@ -39,9 +39,15 @@ Public Class frmCloudUpload
             Me.Invoke(d, New Object() {})
         Else
             ' Column 1 is sent as groupcount, and an entry with a value of zero or less is
-            ' reported instead of uploaded.
+            ' reported instead of uploaded; the queue then moves on as after an upload.
             If queueUploadList(uploadIndex, 1) <= 0 Then
                 MsgBox("업로드할 파일이 유효하지 않습니다." & vbCrLf & queueUploadList(uploadIndex, 0), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "업로드 오류")
+                uploadIndex = uploadIndex + 1
+                If uploadIndex = queueUploadListCount Then
+                    Call finishedUpload()
+                Else
+                    Call runUpload()
+                End If
             Else
                 Me.labTotal.Text = "전체 파일 (" & (uploadIndex + 1) & "/" & queueUploadListCount & ")"
                 ' The maximum is queueUploadListCount, so the bar shows the files before this one.

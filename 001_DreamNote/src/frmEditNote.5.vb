@@ -236,9 +236,8 @@ Partial Public Class frmEditNote
                 End If
             Next
         End If
-        ' Fields are reset even when the user answers No.
-        lstQuestion.SelectedItems.Clear()
-        initFields()
+        ' Fields and edit mode are reset even when the user answers No.
+        btnNew_Click(sender, e)
     End Sub
 
     Sub showLoading(ByVal text As String)

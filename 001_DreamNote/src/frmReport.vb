@@ -820,6 +820,7 @@ Public Class frmReport
             frmTest.closeConfirm = True
             frmTest.Close()
 
+            NOTE_usetimer = False
             frmTest.Show()
 
             ' Without this flag FormClosing would cancel the close and ask for confirmation again.

@@ -3,12 +3,12 @@ Imports System.Text.RegularExpressions
 Public Class CloudTest
     Inherits FormsTest
 
-    ''' <summary>A small card note with two questions, in a new file under folder.</summary>
-    Friend Shared Function WriteNote(ByVal folder As String, ByVal title As String) As String
+    ''' <summary>A small card note with two questions (none if empty), in a new file under folder.</summary>
+    Friend Shared Function WriteNote(ByVal folder As String, ByVal title As String, Optional ByVal empty As Boolean = False) As String
         Dim notePath As String = Path.Combine(folder, Guid.NewGuid().ToString("N").Substring(0, 8) & ".dnt")
         File.WriteAllText(notePath, "<dreamnote><scriptver>1.0</scriptver><type>card</type><author>김하늘</author><title>" & title &
-                          "</title><resources></resources><group type=""blank""><question><text>one</text></question><answer><item><text>하나</text></item></answer></group>" &
-                          "<group type=""blank""><question><text>two</text></question><answer><item><text>둘</text></item></answer></group></dreamnote>")
+                          "</title><resources></resources>" & If(empty, "", "<group type=""blank""><question><text>one</text></question><answer><item><text>하나</text></item></answer></group>" &
+                          "<group type=""blank""><question><text>two</text></question><answer><item><text>둘</text></item></answer></group>") & "</dreamnote>")
         Return notePath
     End Function
 
@@ -52,11 +52,12 @@ Public Class CloudTest
         Dim folder As String = NewFolder()
         Dim titles() As String = {"올림 " & Guid.NewGuid().ToString("N"), "올림 " & Guid.NewGuid().ToString("N")}
         Dim notes() As String = {WriteNote(folder, titles(0)), WriteNote(folder, titles(1))}
-        Dim open As frmOpenNote = OpenWithNotes(notes)
+        ' an empty note listed first is reported, and the queue goes on
+        Dim open As frmOpenNote = OpenWithNotes({WriteNote(folder, "빈 노트", True)}.Concat(notes).ToArray())
         open.wb.Navigate("dreamnote://cloud/upload/cloud-notes.example/" & Uri.EscapeDataString("3학년 영어 단어") & "/a1b2c3d4e5f60718")
         Assert.True(WaitFor(Function() open.panUpload.Visible))
         open.btnUpload.PerformClick()
-        Assert.Equal({"업로드가 모두 완료되었습니다."}, Messages)
+        Assert.Equal({"업로드할 파일이 유효하지 않습니다." & vbCrLf & "빈 노트", "업로드가 모두 완료되었습니다."}, Messages)
 
         Dim page As String
         Using wc As New CookieWebClient
@@ -67,10 +68,10 @@ Public Class CloudTest
         Dim hashes() As String = titles.Select(Function(t) Regex.Match(page, "openhash/(\w+)"">" & t & "<").Groups(1).Value).ToArray()
         Dim back As String = NewFolder()
         Download(open, back, hashes)
-        Assert.Contains("노트 다운로드 및 저장이 완료되었습니다.", Messages(1))
+        Assert.Contains("노트 다운로드 및 저장이 완료되었습니다.", Messages(2))
         For i = 0 To 1
             Assert.Equal(File.ReadAllBytes(notes(i)), File.ReadAllBytes(Path.Combine(back, Path.GetFileName(notes(i)))))
-            Assert.Equal(titles(i), open.lvlist.Items(2 + i).Text)
+            Assert.Equal(titles(i), open.lvlist.Items(3 + i).Text)
         Next
     End Sub
 

@@ -87,6 +87,24 @@ Public Class NoteFilesTest
         Assert.True(ed.listAnswers.ItemCheckedAt(0))
         Assert.False(ed.listAnswers.ItemCheckedAt(1))
         Assert.Equal("부산", ed.listAnswers.ItemAt(1))
+
+        ' an answer row's delete button removes that row, after another row was removed
+        Dim pressDelete = Sub(i As Integer) DirectCast(ed.listAnswers.flpListBox.Controls(i), ctrlMultiAnswersItem).btnDeleteAnswer.PerformClick()
+        ed.btnAddAnswer.PerformClick()
+        ed.listAnswers.ItemSetString(2, "대구")
+        pressDelete(1)
+        ed.btnAddAnswer.PerformClick()
+        pressDelete(2)
+        Assert.Equal({"서울", "대구"}, {ed.listAnswers.ItemAt(0), ed.listAnswers.ItemAt(1)})
+
+        ' deleting (answered No) leaves edit mode, so the next question is added
+        ed.lstQuestion.Items(0).Checked = True
+        ed.btnDelete.PerformClick()
+        ed.txtQuestion.Text = "항구는?"
+        ed.listAnswers.ItemSetString(0, "부산")
+        DirectCast(ed.listAnswers.flpListBox.Controls(0), ctrlMultiAnswersItem).chkRight.Checked = True
+        ed.btnAdd.PerformClick()
+        Assert.Equal({"수도는?", "항구는?"}, ed.lstQuestion.Items.Cast(Of ListViewItem).Select(Function(q) q.Text))
     End Sub
 
     <Fact>

@@ -101,6 +101,9 @@ Public Class TestRunTest
         Assert.Equal("1/2", test.labIndex.Text)
         Assert.Equal("색은?", test.labQuestion.Text)
         Assert.NotNull(test.picQuestion.Image)
+        ' a choice row shows its number, then its text beside it
+        Dim row As ctrlMultiChoicesItem = DirectCast(test.listSelections.flpListBox.Controls(0), ctrlMultiChoicesItem)
+        Assert.True(row.panFlowable.Left >= row.labNumber.Right)
         test.listSelections.ItemSetSelect(0, True)
         test.btnCommand.PerformClick()
         test.btnCmdRight.PerformClick()
@@ -139,7 +142,11 @@ Public Class TestRunTest
     <Fact>
     Public Sub ReportSavesShownQuestionsWithOnlyTheirPicturesAndReviewsThem()
         AnswerMessages(DialogResult.No)
+        MyProject.Forms.frmOpenNote.chkUseTimer.Checked = True
+        MyProject.Forms.frmOpenNote.rdoTimerEach.Checked = True
+        MyProject.Forms.frmOpenNote.txtTimerEach.Text = "5"
         Dim test As frmTest = StartMixTest(Group("blank", "하나", "imgA", "1"), Group("blank", "둘", "imgB", "2"))
+        Assert.True(WaitFor(Function() test.labTime.Text.EndsWith("남음"), 3))
         test.btnCommand.PerformClick()
         test.btnCmdRight.PerformClick()
         test.btnCommand.PerformClick()
@@ -163,6 +170,9 @@ Public Class TestRunTest
         Assert.True(review.Visible)
         Assert.Equal("1/1", review.labIndex.Text)
         Assert.Equal("둘", review.labQuestion.Text)
+        ' the review test has no timer: its clock counts up
+        Assert.True(WaitFor(Function() review.labTime.Text <> "", 3))
+        Assert.EndsWith("경과", review.labTime.Text)
         Assert.False(Application.OpenForms.OfType(Of frmReport).Any)
     End Sub
 
