@@ -35,6 +35,20 @@ service() {
     bash stubs/service/setup.sh
 }
 
+# one test method; now and then Mono hangs unloading the tests' AppDomain after they finished, so
+# a runner still there 30 s after "Finished:" is stopped, and the run is judged by what it reported
+run_one() {
+    timeout 300 mono "$dir/xunit.console.exe" "$1" -method "$2" -noshadow -parallel none -verbose > "$3" 2>&1 &
+    local pid=$! n=0
+    while kill -0 $pid 2>/dev/null; do
+        grep -q "^  Finished:" "$3" && n=$((n + 1))
+        [ $n -lt 150 ] || kill $pid 2>/dev/null || true
+        sleep 0.2
+    done
+    wait $pid || true
+    grep -q "\[FINISHED\]" "$3" && ! grep -qE "\[FAIL\]|Errors: [1-9]" "$3"
+}
+
 # every test method alone in its own runner process: the program keeps its state in modules and
 # default form instances
 run_tests() {
@@ -61,9 +75,7 @@ for f in sorted(pathlib.Path(sys.argv[1]).glob("*.[cv][sb]")):
             fact = False
 PY
         ); do
-            if timeout 300 mono "$dir/xunit.console.exe" "$dir/$(basename "$proj" | sed 's/proj$/dll/; s/\.[a-z]*dll$/.dll/')" \
-                    -method "$name" -noshadow -parallel none > "$dir/last.log" 2>&1 \
-                    && grep -qE "Total: [1-9][0-9]*, Errors: 0, Failed: 0" "$dir/last.log"; then
+            if run_one "$dir/$(basename "$proj" | sed 's/proj$/dll/; s/\.[a-z]*dll$/.dll/')" "$name" "$dir/last.log"; then
                 passed=$((passed + 1)); echo "PASS $name"
             else
                 failed=$((failed + 1)); echo "FAIL $name"; cat "$dir/last.log"
