@@ -104,6 +104,9 @@ Public Class ctrlMultiChoices
         With ntvChoicesItem
             ' & binds more loosely than +, so with two items present the new one is named "item3".
             .Name = "item" & flpListBox.Controls.Count + 1
+            ' Under Mono a row first laid out at its designer width keeps that taller height, and
+            ' the rows below overlap it, so it takes the list's width before it is added.
+            .Width = flpListBox.Width
             .labText.Text = text.ToString
             ' This keeps the first text, so ItemOriginalTextAt still returns it after
             ' ItemSetString.

@@ -97,13 +97,15 @@ Public Class TestRunTest
     <Fact>
     Public Sub TestShowsPicturesMarksAnswersAndStopsIntoReport()
         AnswerMessages(DialogResult.Yes)
-        Dim test As frmTest = StartMixTest(Group("multiple", "색은?", "imgA", "*빨강", "파랑"), Group("blank", "수도는?", "imgB", "서울"))
+        Dim test As frmTest = StartMixTest(Group("multiple", "색은?", "imgA", "*사과는 빨갛고 둥근 과일입니다", "파랑"), Group("blank", "수도는?", "imgB", "서울"))
         Assert.Equal("1/2", test.labIndex.Text)
         Assert.Equal("색은?", test.labQuestion.Text)
         Assert.NotNull(test.picQuestion.Image)
-        ' a choice row shows its number, then its text beside it
-        Dim row As ctrlMultiChoicesItem = DirectCast(test.listSelections.flpListBox.Controls(0), ctrlMultiChoicesItem)
-        Assert.True(row.panFlowable.Left >= row.labNumber.Right)
+        ' choice rows: the number, then the text beside it, as high as the text
+        Dim rows() As ctrlMultiChoicesItem = test.listSelections.flpListBox.Controls.Cast(Of ctrlMultiChoicesItem).ToArray()
+        Assert.True(rows(0).panFlowable.Left >= rows(0).labNumber.Right)
+        Application.DoEvents()
+        Assert.All(rows, Sub(r) Assert.Equal(r.labText.Height, r.Height))
         test.listSelections.ItemSetSelect(0, True)
         test.btnCommand.PerformClick()
         test.btnCmdRight.PerformClick()
