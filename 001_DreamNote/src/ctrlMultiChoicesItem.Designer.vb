@@ -74,7 +74,7 @@ Partial Class ctrlMultiChoicesItem
         Me.labText.Location = New System.Drawing.Point(0, 0)
         Me.labText.Margin = New System.Windows.Forms.Padding(0)
         Me.labText.Name = "labText"
-        Me.labText.Padding = New System.Windows.Forms.Padding(5)
+        Me.labText.Padding = New System.Windows.Forms.Padding(0, 0, 10, 10)
         Me.labText.Size = New System.Drawing.Size(159, 110)
         Me.labText.TabIndex = 1
         Me.labText.TabStop = True
