@@ -42,12 +42,7 @@ Public Class frmCloudUpload
             ' reported instead of uploaded; the queue then moves on as after an upload.
             If queueUploadList(uploadIndex, 1) <= 0 Then
                 MsgBox("업로드할 파일이 유효하지 않습니다." & vbCrLf & queueUploadList(uploadIndex, 0), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "업로드 오류")
-                uploadIndex = uploadIndex + 1
-                If uploadIndex = queueUploadListCount Then
-                    Call finishedUpload()
-                Else
-                    Call runUpload()
-                End If
+                Call nextUpload()
             Else
                 Me.labTotal.Text = "전체 파일 (" & (uploadIndex + 1) & "/" & queueUploadListCount & ")"
                 ' The maximum is queueUploadListCount, so the bar shows the files before this one.
@@ -228,6 +223,13 @@ Public Class frmCloudUpload
         ' After an error the dialog is already closed and the queue stops; after any other reply
         ' it moves on, and the dialog finishes once the index reaches the count.
         If sTokens(0) = "error" Then Exit Sub
+        Call nextUpload()
+    End Sub
+
+    ''' <summary>
+    ''' Moves the queue on to the next entry, and finishes once the index reaches the count.
+    ''' </summary>
+    Private Sub nextUpload()
         uploadIndex = uploadIndex + 1
         If uploadIndex = queueUploadListCount Then
             Call finishedUpload()
