@@ -49,10 +49,15 @@ run_one() {
     grep -q "\[FINISHED\]" "$3" && ! grep -qE "\[FAIL\]|Errors: [1-9]" "$3"
 }
 
+# until the X server answers (at most 30 s)
+wait_display() {
+    for _ in $(seq 60); do xdotool getdisplaygeometry >/dev/null 2>&1 && return 0; sleep 0.5; done
+}
+
 # every test method alone in its own runner process: the program keeps its state in modules and
 # default form instances
 run_tests() {
-    local passed=0 failed=0 dir name
+    local passed=0 failed=0 dir name dll
     for proj in 001_DreamNote/tests/DreamNote.Tests.vbproj 002_updater/tests/updater.Tests.csproj; do
         dir=$out/tests/$(basename "$proj" | sed 's/\.[a-z]*proj$//')
         dotnet build "$proj" -o "$dir" -nologo -v q
@@ -75,7 +80,10 @@ for f in sorted(pathlib.Path(sys.argv[1]).glob("*.[cv][sb]")):
             fact = False
 PY
         ); do
-            if run_one "$dir/$(basename "$proj" | sed 's/proj$/dll/; s/\.[a-z]*dll$/.dll/')" "$name" "$dir/last.log"; then
+            dll=$dir/$(basename "$proj" | sed 's/proj$/dll/; s/\.[a-z]*dll$/.dll/')
+            # a runner that found no display (the X server was not answering yet) runs once more
+            if run_one "$dll" "$name" "$dir/last.log" || { grep -q "Could not open display" "$dir/last.log" &&
+                wait_display && run_one "$dll" "$name" "$dir/last.log"; }; then
                 passed=$((passed + 1)); echo "PASS $name"
             else
                 failed=$((failed + 1)); echo "FAIL $name"; cat "$dir/last.log"
@@ -91,9 +99,10 @@ case "${1:-}" in
         install
         build
         service
-        xvfb-run -a -s "-screen 0 1280x1024x24" bash "$0" _tests
+        xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" bash "$0" _tests
         ;;
     _tests)
+        wait_display || true
         run_tests
         ;;
     start)
