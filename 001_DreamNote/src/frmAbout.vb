@@ -103,8 +103,7 @@ Partial Public Class frmAbout
     ' 홈페이지 링크
     Private Sub linkHomepage_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkHomepage.LinkClicked
         ' The address opened is the label text itself, so editing the text changes the target.
-        ' Mono opens no URL through Process.Start (it finds xdg-open but never runs it), so on Unix it is handed to xdg-open.
-        If Environment.OSVersion.Platform = PlatformID.Unix Then System.Diagnostics.Process.Start("xdg-open", linkHomepage.Text) Else System.Diagnostics.Process.Start(linkHomepage.Text)
+        openUrl(linkHomepage.Text)
     End Sub
 
     ' 창 경계를 강조

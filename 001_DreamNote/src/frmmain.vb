@@ -387,9 +387,9 @@ Public Class frmmain
                         Dim downloadUri As Uri = Nothing
                         If Uri.TryCreate(seperated(2), UriKind.Absolute, downloadUri) AndAlso _
                            (downloadUri.Scheme = Uri.UriSchemeHttp OrElse downloadUri.Scheme = Uri.UriSchemeHttps) Then
-                            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", downloadUri.AbsoluteUri) Else Process.Start(downloadUri.AbsoluteUri)
+                            openUrl(downloadUri.AbsoluteUri)
                         Else
-                            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", "http://app.studyvendor.example/") Else Process.Start("http://app.studyvendor.example/")
+                            openUrl("http://app.studyvendor.example/")
                         End If
                         End
                     ElseIf outcome.StartsWith("old:update") Then
@@ -406,7 +406,7 @@ Public Class frmmain
                             End
                         Catch ex As Exception
                             MsgBox("자동 업데이트 프로그램을 찾지 못하였습니다. http://app.studyvendor.example/ 에서 새로운 버전을 다운로드해 주세요." & vbNewLine & ex.ToString, vbCritical, "자동 업데이트 실패")
-                            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", "http://app.studyvendor.example/") Else Process.Start("http://app.studyvendor.example/")
+                            openUrl("http://app.studyvendor.example/")
                             End
                         End Try
                     Else
@@ -608,8 +608,7 @@ Public Class frmmain
             frmWeb.Focus()
             e.Cancel = True
         ElseIf e.Url.AbsoluteUri.StartsWith("external://") Then
-            ' Mono opens no URL through Process.Start (it finds xdg-open but never runs it), so on Unix it is handed to xdg-open.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", "http://" + e.Url.AbsoluteUri.Substring(11)) Else Process.Start("http://" + e.Url.AbsoluteUri.Substring(11))
+            openUrl("http://" + e.Url.AbsoluteUri.Substring(11))
             e.Cancel = True
         End If
     End Sub

@@ -47,6 +47,14 @@ Module modCommon
         If value Is Nothing Then Return ""
         Return value
     End Function
+
+    ''' <summary>
+    ''' 주소를 시스템 브라우저로 연다. Mono는 Process.Start로 URL을 열지 못하므로(xdg-open을 찾고도 실행하지
+    ''' 않는다) Unix에서는 xdg-open에 넘긴다.
+    ''' </summary>
+    Public Sub openUrl(ByVal url As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", url) Else Process.Start(url)
+    End Sub
 #End Region
 
 #Region "이미지"
