@@ -102,8 +102,8 @@ Public Class ctrlMultiChoices
         Me.SuspendLayout()
         Dim ntvChoicesItem As New ctrlMultiChoicesItem
         With ntvChoicesItem
-            ' & binds more loosely than +, so with two items present the new one is named "item3".
-            .Name = "item" & flpListBox.Controls.Count + 1
+            ' The name is the key that Remove(name) and itemClicked look up, so no two rows share one.
+            .Name = "item" & Guid.NewGuid().ToString("N")
             ' Under Mono a row first laid out at its designer width keeps that taller height, and
             ' the rows below overlap it, so it takes the list's width before it is added.
             .Width = flpListBox.Width

@@ -75,23 +75,31 @@ Public Class frmCloudDownload
             wReq.CookieContainer = wCookie
 
 
-            Dim wSw As New StreamWriter(wReq.GetRequestStream())
-            wSw.Write("platform=win&thisver=1.11&hash=" & queueHash(nowIndex))
-            wSw.Close()
-            wSw.Dispose()
-            wSw = Nothing
+            ' A network failure or an HTTP error status is reported like a failed download.
+            Dim Value As String
+            Try
+                Dim wSw As New StreamWriter(wReq.GetRequestStream())
+                wSw.Write("platform=win&thisver=1.11&hash=" & queueHash(nowIndex))
+                wSw.Close()
+                wSw.Dispose()
+                wSw = Nothing
 
 
-            wRes = DirectCast(wReq.GetResponse(), HttpWebResponse)
-            ' Keeps cookies returned by the server, so later requests in this queue send them
-            ' back.
-            wCookie.Add(wRes.Cookies)
+                wRes = DirectCast(wReq.GetResponse(), HttpWebResponse)
+                ' Keeps cookies returned by the server, so later requests in this queue send them
+                ' back.
+                wCookie.Add(wRes.Cookies)
 
-            Dim wSr As New StreamReader(wRes.GetResponseStream(), Encoding.GetEncoding("utf-8"))
-            Dim Value As String = wSr.ReadToEnd()
+                Dim wSr As New StreamReader(wRes.GetResponseStream(), Encoding.GetEncoding("utf-8"))
+                Value = wSr.ReadToEnd()
 
-            wSr.Dispose()
-            wSr = Nothing
+                wSr.Dispose()
+                wSr = Nothing
+            Catch ex As WebException
+                MsgBox("다운로드에 문제가 발생하였습니다." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "다운로드 오류")
+                closeMe()
+                Exit Sub
+            End Try
 
 
             ' The reply is "|"-separated: the first field is "error" or "success". On success, the
@@ -110,6 +118,9 @@ Public Class frmCloudDownload
                     closeMe()
                 ElseIf res(1) = "nofile" Then
                     MsgBox("서버에 파일이 없습니다.", MsgBoxStyle.Exclamation, "다운로드 실패")
+                    closeMe()
+                Else
+                    MsgBox("기타 오류 : " & res(1), MsgBoxStyle.Exclamation, "다운로드 실패")
                     closeMe()
                 End If
             ElseIf res(0) = "success" Then
@@ -208,7 +219,10 @@ Public Class frmCloudDownload
     End Sub
 
     Private Sub client_DownloadCompleted(sender As Object, e As AsyncCompletedEventArgs)
-        If e.Cancelled = True OrElse e.Error IsNot Nothing Then
+        If e.Cancelled = True Then
+            ' btnCancel_Click stopped the download and has already closed the window.
+            Exit Sub
+        ElseIf e.Error IsNot Nothing Then
             Dim errMsg As String = ""
             If e.Error IsNot Nothing Then errMsg = e.Error.Message
             MsgBox("클라우드에서 다운로드에 실패하였습니다." & vbCrLf & errMsg, MsgBoxStyle.Exclamation, "다운로드 실패")

@@ -57,19 +57,25 @@ Public Class frmCloudUpload
                 wReq.ContentType = "application/x-www-form-urlencoded; charset=utf-8"
                 wReq.CookieContainer = wCookie
 
-                Dim wWriter As New StreamWriter(wReq.GetRequestStream())
-                wWriter.Write("platform=win&thisver=1.11&server=" & uploadCloudServer & "&uploadtype=" & uploadType & "&cloudhash=" & uploadCloudHash)
-                wWriter.Close()
-                wWriter.Dispose()
-                wWriter = Nothing
+                Dim body As String
+                Try
+                    Dim wWriter As New StreamWriter(wReq.GetRequestStream())
+                    wWriter.Write("platform=win&thisver=1.11&server=" & uploadCloudServer & "&uploadtype=" & uploadType & "&cloudhash=" & uploadCloudHash)
+                    wWriter.Close()
+                    wWriter.Dispose()
+                    wWriter = Nothing
 
-                wRes = wReq.GetResponse()
-                wCookie.Add(wRes.Cookies)
+                    wRes = wReq.GetResponse()
+                    wCookie.Add(wRes.Cookies)
 
-                Dim rStreamReader As StreamReader = New StreamReader(wRes.GetResponseStream, System.Text.Encoding.GetEncoding("utf-8"))
-                Dim body As String = rStreamReader.ReadToEnd
-                rStreamReader.Dispose()
-                rStreamReader = Nothing
+                    Dim rStreamReader As StreamReader = New StreamReader(wRes.GetResponseStream, System.Text.Encoding.GetEncoding("utf-8"))
+                    body = rStreamReader.ReadToEnd
+                    rStreamReader.Dispose()
+                    rStreamReader = Nothing
+                Catch ex As WebException
+                    Call uploadFailed(ex)
+                    Exit Sub
+                End Try
                 ' The reply is "status|detail|...". On success, field 1 is the token and field 2
                 ' is the upload URL.
                 Dim sTokens() As String = Split(body, "|")
@@ -101,10 +107,10 @@ Public Class frmCloudUpload
                     Dim sToken As String = sTokens(1)
 
                     Dim sFinalUrl As String = sRequestId & "?token=" & sToken
-                    ' getRequestUpload later splits this string on "&" and then "=", so each value
-                    ' must contain neither; a value with "=" would be cut at its first one. It is
+                    ' getRequestUpload later splits this string on "&" and then "=", and unescapes
+                    ' each value, so the title is escaped here: "&" and "=" in it are kept. It is
                     ' kept in a field because that method runs later on another thread.
-                    uploadPostString = "token=" & sToken & "&cloudhash=" & uploadCloudHash & "&uploadtype=" & uploadType & "&notetitle=" & queueUploadList(uploadIndex, 0) & "&groupcount=" & queueUploadList(uploadIndex, 1) & "&notetype=" & queueUploadList(uploadIndex, 3)
+                    uploadPostString = "token=" & sToken & "&cloudhash=" & uploadCloudHash & "&uploadtype=" & uploadType & "&notetitle=" & Uri.EscapeDataString(queueUploadList(uploadIndex, 0)) & "&groupcount=" & queueUploadList(uploadIndex, 1) & "&notetype=" & queueUploadList(uploadIndex, 3)
 
                     '업로드
                     wReq = System.Net.HttpWebRequest.Create(sFinalUrl)
@@ -129,52 +135,64 @@ Public Class frmCloudUpload
         Dim ul As String = queueUploadList(uploadIndex, 4)
 
         Dim req As HttpWebRequest = CType(asynchronousResult.AsyncState, HttpWebRequest)
-        Dim postStream As Stream = req.EndGetRequestStream(asynchronousResult)
+        Try
+            Dim postStream As Stream = req.EndGetRequestStream(asynchronousResult)
 
-        Dim postDataFormat As String = "Content-Disposition: form-data; name=""{0}""" & vbCrLf & vbCrLf & "{1}"
-        Dim arrUploadPostString() As String = Split(uploadPostString, "&")
-        Dim i As Integer
-        For i = 0 To arrUploadPostString.Length - 1
+            Dim postDataFormat As String = "Content-Disposition: form-data; name=""{0}""" & vbCrLf & vbCrLf & "{1}"
+            Dim arrUploadPostString() As String = Split(uploadPostString, "&")
+            Dim i As Integer
+            For i = 0 To arrUploadPostString.Length - 1
+                postStream.Write(boundaryBytes, 0, boundaryBytes.Length)
+                Dim str() As String = Split(arrUploadPostString(i), "=")
+                Dim postText As String = String.Format(postDataFormat, str(0), Uri.UnescapeDataString(str(1)))
+                Dim postBuffer As Byte() = System.Text.Encoding.UTF8.GetBytes(postText)
+                postStream.Write(postBuffer, 0, postBuffer.Length)
+            Next
+
             postStream.Write(boundaryBytes, 0, boundaryBytes.Length)
-            Dim str() As String = Split(arrUploadPostString(i), "=")
-            Dim postText As String = String.Format(postDataFormat, str(0), str(1))
-            Dim postBuffer As Byte() = System.Text.Encoding.UTF8.GetBytes(postText)
-            postStream.Write(postBuffer, 0, postBuffer.Length)
-        Next
 
-        postStream.Write(boundaryBytes, 0, boundaryBytes.Length)
+            Dim fileDataFormat As String = "Content-Disposition: form-data; name=""{0}""; filename=""{1}""" & vbCrLf & "Content-Type: {2}" & vbCrLf & vbCrLf
+            Dim fileHeader As String = String.Format(fileDataFormat, "notefile", ul, "application/octet-stream")
+            Dim fileHeaderBuffer As Byte() = System.Text.Encoding.UTF8.GetBytes(fileHeader)
+            postStream.Write(fileHeaderBuffer, 0, fileHeaderBuffer.Length)
+            Using fileStream As System.IO.FileStream = New System.IO.FileStream(ul, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
-        Dim fileDataFormat As String = "Content-Disposition: form-data; name=""{0}""; filename=""{1}""" & vbCrLf & "Content-Type: {2}" & vbCrLf & vbCrLf
-        Dim fileHeader As String = String.Format(fileDataFormat, "notefile", ul, "application/octet-stream")
-        Dim fileHeaderBuffer As Byte() = System.Text.Encoding.UTF8.GetBytes(fileHeader)
-        postStream.Write(fileHeaderBuffer, 0, fileHeaderBuffer.Length)
-        Dim fileStream As System.IO.FileStream = New System.IO.FileStream(ul, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                Dim buffer As Byte() = New Byte(4095) {}
+                Dim chunkSize As Integer = 0
+                Dim totalCountChunk As Integer = 0
+                ' The file is copied in 4096-byte chunks until Read returns 0. A 10,000-byte file is
+                ' written as 4096, 4096 and 1808 bytes.
+                Do While InlineAssignHelper(chunkSize, fileStream.Read(buffer, 0, buffer.Length)) <> 0
+                    postStream.Write(buffer, 0, chunkSize)
+                    totalCountChunk = totalCountChunk + 1
+                Loop
+            End Using
 
-        Dim buffer As Byte() = New Byte(4095) {}
-        Dim chunkSize As Integer = 0
-        Dim totalCountChunk As Integer = 0
-        ' The file is copied in 4096-byte chunks until Read returns 0. A 10,000-byte file is
-        ' written as 4096, 4096 and 1808 bytes.
-        Do While InlineAssignHelper(chunkSize, fileStream.Read(buffer, 0, buffer.Length)) <> 0
-            postStream.Write(buffer, 0, chunkSize)
-            totalCountChunk = totalCountChunk + 1
-        Loop
-        fileStream.Close()
+            ' The trailing "--" marks the end of the whole body. Without it the last part is
+            ' incomplete.
+            Dim boundaryEndBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(vbCrLf & "--" & boundary & "--" & vbCrLf)
+            postStream.Write(boundaryEndBytes, 0, boundaryEndBytes.Length)
+            postStream.Close()
 
-        ' The trailing "--" marks the end of the whole body. Without it the last part is
-        ' incomplete.
-        Dim boundaryEndBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(vbCrLf & "--" & boundary & "--" & vbCrLf)
-        postStream.Write(boundaryEndBytes, 0, boundaryEndBytes.Length)
-        postStream.Close()
-
-        '다시 리퀘스트
-        Dim Result As IAsyncResult = req.BeginGetResponse(AddressOf getResponseUpload, req)
+            '다시 리퀘스트
+            Dim Result As IAsyncResult = req.BeginGetResponse(AddressOf getResponseUpload, req)
+        Catch ex As WebException
+            Call uploadFailed(ex)
+        Catch ex As IOException
+            Call uploadFailed(ex)
+        End Try
     End Sub
 
     Dim uploadFinalGetUrl As String
     Private Sub getResponseUpload(ByVal asynchronousResult As IAsyncResult)
         Dim req As HttpWebRequest = asynchronousResult.AsyncState
-        Dim res As HttpWebResponse = req.EndGetResponse(asynchronousResult)
+        Dim res As HttpWebResponse
+        Try
+            res = req.EndGetResponse(asynchronousResult)
+        Catch ex As WebException
+            Call uploadFailed(ex)
+            Exit Sub
+        End Try
 
         Dim s As Stream = res.GetResponseStream
 
@@ -236,6 +254,17 @@ Public Class frmCloudUpload
         Else
             Call runUpload()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A request that fails (no connection, an HTTP error status) is reported and the dialog closes,
+    ''' so the queue stops. A request that btnCancel_Click aborted is not reported: the dialog is
+    ''' already closed.
+    ''' </summary>
+    Private Sub uploadFailed(ByVal ex As Exception)
+        If TypeOf ex Is WebException AndAlso DirectCast(ex, WebException).Status = WebExceptionStatus.RequestCanceled Then Exit Sub
+        MsgBox("업로드에 오류가 발생하였습니다." & vbNewLine & ex.Message, MsgBoxStyle.Critical, "업로드 오류")
+        Call closeMe()
     End Sub
 
     '업로드 창 닫기

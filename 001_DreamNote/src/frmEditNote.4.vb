@@ -460,9 +460,16 @@ Partial Public Class frmEditNote
                                                 While sReader.MoveToNextAttribute
                                                     writer.WriteAttributeString(sReader.Name, sReader.Value)
                                                 End While
+                                                sReader.MoveToElement()
                                             End If
                                             lastPoint(xLP) = sReader.Name
                                             xLP += 1
+                                            ' An empty element (<text />) has no EndElement, so it is
+                                            ' closed and popped here.
+                                            If sReader.IsEmptyElement Then
+                                                writer.WriteFullEndElement()
+                                                xLP -= 1
+                                            End If
                                         Case XmlNodeType.Text
                                             writer.WriteString(sReader.Value)
                                             ' Element names are kept as a stack of open elements
@@ -491,6 +498,10 @@ Partial Public Class frmEditNote
                                     Else
                                         lstQuestion.Items.Add(groupText, 1)
                                     End If
+                                Else
+                                    ' A group without a type is subjective, as the question editor
+                                    ' reads it.
+                                    lstQuestion.Items.Add(groupText, 1)
                                 End If
                             Else
                                 lstQuestion.Items.Add(groupText)

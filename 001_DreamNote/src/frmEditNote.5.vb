@@ -214,7 +214,7 @@ Partial Public Class frmEditNote
         ofile.Filter = "이미지 파일(*.gif,*.jpg,*.bmp,*.png,*.jpeg)|*.gif;*.jpg;*.bmp;*.png;*.jpeg"
         ofile.ShowDialog()
         If File.Exists(ofile.FileName) = True Then
-            imgQuestion = Image.FromFile(ofile.FileName)
+            imgQuestion = Image.FromStream(New MemoryStream(File.ReadAllBytes(ofile.FileName)))
             ' An empty Tag marks a picture taken from a file rather than from the note's
             ' resources.
             picQuestion.Tag = ""
@@ -515,6 +515,8 @@ Partial Public Class frmEditNote
             ' save before closing.
             If txtTitle.Text = "" Then txtTitle.Text = "제목 없음"
             btnSave.PerformClick()
+            ' A new note whose save dialog was cancelled is still unsaved, so the editor stays open.
+            If newMode Then Exit Sub
             frmmain.Show()
             closeConfirm = True
             Me.Close()
@@ -609,7 +611,7 @@ Partial Public Class frmEditNote
         ofile.FileName = ""
         ofile.ShowDialog()
         If File.Exists(ofile.FileName) = True Then
-            imgAnswer = Image.FromFile(ofile.FileName)
+            imgAnswer = Image.FromStream(New MemoryStream(File.ReadAllBytes(ofile.FileName)))
             picAnswer.Tag = ""
             setResizedImage(imgAnswer, picAnswer)
         End If

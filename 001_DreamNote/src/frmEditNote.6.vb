@@ -63,7 +63,14 @@ Partial Public Class frmEditNote
         files = e.Data.GetData(DataFormats.FileDrop)
         ' Only the first dropped file is used.
         If files.Length > 0 Then
-            imgQuestion = Image.FromFile(files(0))
+            ' Read through memory so the file is not kept open; a file that is no picture is
+            ' refused and the shown picture stays.
+            Try
+                imgQuestion = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(files(0))))
+            Catch ex As ArgumentException
+                MsgBox("올바르지 않은 그림 파일입니다.", MsgBoxStyle.Exclamation, "그림 추가")
+                Exit Sub
+            End Try
             picQuestion.Tag = ""
             setResizedImage(imgQuestion, picQuestion)
         End If
@@ -102,7 +109,12 @@ Partial Public Class frmEditNote
         Dim files() As String
         files = e.Data.GetData(DataFormats.FileDrop)
         If files.Length > 0 Then
-            imgAnswer = Image.FromFile(files(0))
+            Try
+                imgAnswer = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(files(0))))
+            Catch ex As ArgumentException
+                MsgBox("올바르지 않은 그림 파일입니다.", MsgBoxStyle.Exclamation, "그림 추가")
+                Exit Sub
+            End Try
             picAnswer.Tag = ""
             setResizedImage(imgAnswer, picAnswer)
         End If

@@ -46,9 +46,10 @@ Public Class frmOpenNote
             Return True
         ElseIf msg.WParam.ToInt32 = CInt(Keys.Escape) AndAlso (panQuestion.Visible Or panUpload.Visible) Then
             panQuestion.Visible = False
+            ' Only the upload panel moved the form right, so only its closing moves it back.
+            If panUpload.Visible Then Me.Left -= Int(92)
             panUpload.Visible = False
             Me.Width = 900
-            Me.Left -= Int(92)
             Me.Invalidate()
             Return True
         Else
@@ -566,6 +567,12 @@ Public Class frmOpenNote
                                                 End If
                                                 xmlNodes(cnc) = xmlGroup.Name
                                                 cnc += 1
+                                                ' An empty element (<text />) has no EndElement, so it
+                                                ' is closed and popped here.
+                                                If xmlGroup.IsEmptyElement Then
+                                                    xtx.WriteFullEndElement()
+                                                    cnc -= 1
+                                                End If
                                             Case XmlNodeType.Text
                                                 xtx.WriteString(xmlGroup.Value)
                                                 If noteTestType = "card" Then
@@ -618,6 +625,10 @@ Public Class frmOpenNote
                     End Select
                 End While
                 xmlMess.Close()
+                ' Notes may sit in different folders, so each extracted script is deleted as soon as
+                ' both of its readers are closed.
+                If isZipfile Then Kill(noteZipFile)
+                isZipfile = False
             End If
         Next
 
@@ -649,7 +660,6 @@ Public Class frmOpenNote
                 Next
             Next
         End If
-        If isZipfile Then Kill(noteZipFile)
         Call hideLoading()
         ' If a test window is already open it is closed with its confirm flag set. Otherwise
         ' closeForTest stops closeProcedure from showing the main form again while the test opens.
@@ -967,7 +977,7 @@ Public Class frmOpenNote
             Dim spliR() As String = Split(openUrl.Substring(27), ",")
             If Enumerable.Any(Enumerable.OfType(Of frmCloudDownload)(Application.OpenForms)) Then
                 '다운로드 확인 메세지
-                If MsgBox("현재 다운로드중인 파일이 있습니다. 기존의 다운로드를 중단하시겠습니까?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "다운로드 시작") = MsgBoxResult.No Then
+                If MsgBox("현재 다운로드중인 파일이 있습니다. 기존의 다운로드를 중단하시겠습니까?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "다운로드 시작") = MsgBoxResult.Yes Then
                     frmCloudDownload.Close()
                     Application.DoEvents()
                 End If
@@ -1005,11 +1015,11 @@ Public Class frmOpenNote
                 xFE = Nothing
             End With
         ElseIf openUrl.StartsWith("dreamnote://cloud/upload/") Then
-            panUpload.Visible = True
             ' The form is narrowed to 716 and moved right by half the 184 lost, so it stays
-            ' centred; every close path reverses this.
+            ' centred; it moves only when the panel opens, and every close path reverses this.
+            If Not panUpload.Visible Then Me.Left += Int(92)
+            panUpload.Visible = True
             Me.Width = 716
-            Me.Left += Int(92)
             Me.Invalidate()
 
             Dim spliR() As String = Split(openUrl.Substring(25), "/")
@@ -1024,9 +1034,9 @@ Public Class frmOpenNote
             uploadType = "shared"
             e.Cancel = True
         ElseIf openUrl.StartsWith("dreamnote://cloud/privateupload/") Then
+            If Not panUpload.Visible Then Me.Left += Int(92)
             panUpload.Visible = True
             Me.Width = 716
-            Me.Left += Int(92)
             Me.Invalidate()
 
             uploadCloudServer = openUrl.Substring(32)

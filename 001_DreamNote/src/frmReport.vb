@@ -165,11 +165,11 @@ Public Class frmReport
         labReportTitle.Text = Int(NOTE_timer / 60) & "분 " & NOTE_timer - Int(NOTE_timer / 60) * 60 & _
             "초간 진행된 " & NOTE_list_count & "개 문항 테스트"
         ' The rate is right answers over all questions. Example: 7 of 9 gives 77.8 with the
-        ' "###.#" format.
+        ' "##0.#" format, and none right gives 0.
         labReportResult.Text = "정답 : " & NOTE_count_right & "개" & _
             "    오답 : " & NOTE_count_wrong & "개" & _
             "    건너뛰기 : " & NOTE_count_default & "개" & _
-            "    정답률 : " & Format(((NOTE_count_right / NOTE_list_count) * 100), "###.#") & "%"
+            "    정답률 : " & Format(((NOTE_count_right / NOTE_list_count) * 100), "##0.#") & "%"
         Application.DoEvents()
         orderOriginal = False
         ' The first report is built when this blank page completes, through wb_DocumentCompleted.

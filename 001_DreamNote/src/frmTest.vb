@@ -233,8 +233,8 @@ Public Class frmTest
                             If i < _keyList.Length Then
                                 ' From the tenth choice on, letters are used. Index k in
                                 ' _keyCodeList pairs with _keyList(k + 9), which is why 9 is
-                                ' added.
-                                If _keyCodeList.Contains(thisKey) Then
+                                ' added. A letter past the last shown choice does nothing.
+                                If _keyCodeList.Contains(thisKey) AndAlso Array.IndexOf(_keyCodeList, thisKey) + 9 < listSelections.Count Then
                                     j = Array.IndexOf(_keyCodeList, thisKey) + 9
                                     If listSelections.ItemSelectedAt(j) Then listSelections.ItemSetSelect(j, False) Else listSelections.ItemSetSelect(j, True)
                                     If NOTE_type = "card" Then btnCommand.PerformClick()

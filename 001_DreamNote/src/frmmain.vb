@@ -255,42 +255,54 @@ Public Class frmmain
         My.Computer.Registry.ClassesRoot.CreateSubKey(sKeyName).SetValue("", "DreamNoteTextScript", Microsoft.Win32.RegistryValueKind.String)
         My.Computer.Registry.ClassesRoot.CreateSubKey(subKeyName1).SetValue("", "DreamNote Text Script File", Microsoft.Win32.RegistryValueKind.String)
         My.Computer.Registry.ClassesRoot.CreateSubKey(subKeyName12).SetValue("", Application.ExecutablePath & " ""%l"" ", Microsoft.Win32.RegistryValueKind.String)
-        My.Computer.Registry.ClassesRoot.CreateSubKey(subKeyName2).SetValue("", "iconpath", Microsoft.Win32.RegistryValueKind.ExpandString)
+        My.Computer.Registry.ClassesRoot.CreateSubKey(subKeyName2).SetValue("", Application.ExecutablePath & ",0", Microsoft.Win32.RegistryValueKind.ExpandString)
     End Sub
 
     Private Sub labTitle_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
     End Sub
 
+    ''' <summary>
+    ''' 서버에 닿지 않거나 서버가 오류 상태로 답하면 시간 초과처럼 알린다. 시간 초과로 Abort된
+    ''' 요청(RequestCanceled)은 TimeoutRequest가 이미 알렸다. 응답을 기다리는 동안에도 시간 초과를 잰다.
+    ''' </summary>
     Private Sub GetRequestStreamCallback(ByVal asynchronousResult As IAsyncResult)
         Dim request As HttpWebRequest = DirectCast(asynchronousResult.AsyncState, HttpWebRequest)
-        Dim postStream As Stream = request.EndGetRequestStream(asynchronousResult)
+        Try
+            Dim postStream As Stream = request.EndGetRequestStream(asynchronousResult)
 
-        Dim byteArray() As Byte
-        Dim postData As String
-        postData = "fromdreamnote=yes&platform=win&thisver=1.11&tid=" + txtid.Text + "&tpw=" + txtpw.Text + "&comname=" + My.Computer.Name
-        byteArray = System.Text.Encoding.UTF8.GetBytes(postData)
-        postStream.Write(byteArray, 0, byteArray.Length)
-        postStream.Close()
-        Dim theResponse As IAsyncResult = request.BeginGetResponse(New AsyncCallback(AddressOf GetResponseCallback), request)
-
+            Dim byteArray() As Byte
+            Dim postData As String
+            postData = "fromdreamnote=yes&platform=win&thisver=1.11&tid=" + Uri.EscapeDataString(txtid.Text) + "&tpw=" + Uri.EscapeDataString(txtpw.Text) + "&comname=" + My.Computer.Name
+            byteArray = System.Text.Encoding.UTF8.GetBytes(postData)
+            postStream.Write(byteArray, 0, byteArray.Length)
+            postStream.Close()
+            Dim theResponse As IAsyncResult = request.BeginGetResponse(New AsyncCallback(AddressOf GetResponseCallback), request)
+            ThreadPool.RegisterWaitForSingleObject(theResponse.AsyncWaitHandle, New WaitOrTimerCallback(AddressOf TimeoutRequest), request, request.Timeout, True)
+        Catch ex As WebException
+            If ex.Status <> WebExceptionStatus.RequestCanceled Then TimeoutRequest(request, True)
+        End Try
 
     End Sub
 
     Private Sub GetResponseCallback(ByVal asynchronousResult As IAsyncResult)
         Dim request As HttpWebRequest = DirectCast(asynchronousResult.AsyncState, HttpWebRequest)
-        Dim response As HttpWebResponse = DirectCast(request.EndGetResponse(asynchronousResult), HttpWebResponse)
-        Dim streamResponse As Stream = response.GetResponseStream()
+        Try
+            Using response As HttpWebResponse = DirectCast(request.EndGetResponse(asynchronousResult), HttpWebResponse)
+                Dim streamResponse As Stream = response.GetResponseStream()
 
-        Dim streamRead As New StreamReader(streamResponse)
+                Dim streamRead As New StreamReader(streamResponse)
 
-        Dim receivedText As String
-        receivedText = streamRead.ReadToEnd()
+                Dim receivedText As String
+                receivedText = streamRead.ReadToEnd()
 
-        proceedLogin(receivedText)
+                proceedLogin(receivedText)
 
-        streamResponse.Close()
-        streamRead.Close()
-        response.Close()
+                streamResponse.Close()
+                streamRead.Close()
+            End Using
+        Catch ex As WebException
+            If ex.Status <> WebExceptionStatus.RequestCanceled Then TimeoutRequest(request, True)
+        End Try
 
     End Sub
 

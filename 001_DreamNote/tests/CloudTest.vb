@@ -50,8 +50,9 @@ Public Class CloudTest
     <Fact>
     Public Sub NotesUploadedToSharedCloudDownloadAgainIntoTheList()
         Dim folder As String = NewFolder()
-        Dim titles() As String = {"올림 " & Guid.NewGuid().ToString("N"), "올림 " & Guid.NewGuid().ToString("N")}
-        Dim notes() As String = {WriteNote(folder, titles(0)), WriteNote(folder, titles(1))}
+        ' "&" and "=" in a title are sent as they are
+        Dim titles() As String = {"올림 " & Guid.NewGuid().ToString("N"), "올림 A&B=C " & Guid.NewGuid().ToString("N")}
+        Dim notes() As String = {WriteNote(folder, titles(0)), WriteNote(folder, Security.SecurityElement.Escape(titles(1)))}
         ' an empty note listed first is reported, and the queue goes on
         Dim open As frmOpenNote = OpenWithNotes({WriteNote(folder, "빈 노트", True)}.Concat(notes).ToArray())
         open.wb.Navigate("dreamnote://cloud/upload/cloud-notes.example/" & Uri.EscapeDataString("3학년 영어 단어") & "/a1b2c3d4e5f60718")
@@ -65,7 +66,7 @@ Public Class CloudTest
             wc.Encoding = Text.Encoding.UTF8
             page = wc.DownloadString("https://app.studyvendor.example:40000/cloud/")
         End Using
-        Dim hashes() As String = titles.Select(Function(t) Regex.Match(page, "openhash/(\w+)"">" & t & "<").Groups(1).Value).ToArray()
+        Dim hashes() As String = titles.Select(Function(t) Regex.Match(page, "openhash/(\w+)"">" & Regex.Escape(t.Replace("&", "&amp;")) & "<").Groups(1).Value).ToArray()
         Dim back As String = NewFolder()
         Download(open, back, hashes)
         Assert.Contains("노트 다운로드 및 저장이 완료되었습니다.", Messages(2))
@@ -76,21 +77,48 @@ Public Class CloudTest
     End Sub
 
     <Fact>
-    Public Sub DownloadOfUnknownNoteSaysSo()
+    Public Sub DownloadOfUnknownNoteOrServerErrorSaysSo()
         Dim open As frmOpenNote = OpenWithNotes()
         Download(open, NewFolder(), "0123456789abcdef")
         Assert.Equal({"서버에 파일이 없습니다."}, Messages)
+        Assert.Equal("ok", Stub("fail?path=/cloud/_get_download_token.php"))
+        Download(open, NewFolder(), "e1f2a3b4c5d6e7f8")
+        Assert.StartsWith("다운로드에 문제가 발생하였습니다.", Messages.Last)
         Assert.Equal(0, open.lvlist.Items.Count)
     End Sub
 
     <Fact>
-    Public Sub UploadToClosedCloudIsRefused()
+    Public Sub UploadToClosedCloudServerErrorOrCancelStops()
         Dim folder As String = NewFolder()
         Dim open As frmOpenNote = OpenWithNotes(WriteNote(folder, "마감 1"), WriteNote(folder, "마감 2"))
-        open.wb.Navigate("dreamnote://cloud/upload/cloud-notes.example/x/b2c3d4e5f6071829")
-        Assert.True(WaitFor(Function() open.panUpload.Visible))
-        open.btnUpload.PerformClick()
-        WaitFor(Function() False, 2) ' the queue must not go on after the error
+        Dim upload = Sub(cloud As String)
+                         open.wb.Navigate("dreamnote://cloud/upload/cloud-notes.example/x/" & cloud)
+                         Assert.True(WaitFor(Function() open.panUpload.Visible))
+                         open.btnUpload.PerformClick()
+                         WaitFor(Function() False, 2) ' the queue must not go on after the error
+                     End Sub
+        upload("b2c3d4e5f6071829")
         Assert.Equal({"이 클라우드에 업로드 할 권한이 없습니다."}, Messages)
+
+        ' an HTTP error to the upload is reported
+        Assert.Equal("ok", Stub("fail?path=/cloud/_upload.php"))
+        upload("a1b2c3d4e5f60718")
+        Assert.Equal(2, Messages.Count)
+        Assert.StartsWith("업로드에 오류가 발생하였습니다.", Messages.Last)
+
+        ' cancel while the service has not answered: nothing more is said, the program goes on
+        Assert.Equal("ok", Stub("fail?path=/cloud/_upload.php&seconds=3"))
+        Dim cancel As New Timer With {.Interval = 500}
+        AddHandler cancel.Tick, Sub()
+                                    For Each f As frmCloudUpload In Application.OpenForms.OfType(Of frmCloudUpload).ToList()
+                                        cancel.Stop()
+                                        f.btnCancel.PerformClick()
+                                    Next
+                                End Sub
+        cancel.Start()
+        upload("a1b2c3d4e5f60718")
+        WaitFor(Function() False, 3)
+        Assert.Equal(2, Messages.Count)
+        Assert.False(Application.OpenForms.OfType(Of frmCloudUpload).Any)
     End Sub
 End Class

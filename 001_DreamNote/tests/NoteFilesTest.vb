@@ -35,14 +35,14 @@ Public Class NoteFilesTest
     End Function
 
     ''' <summary>
-    ''' Drops the picture file on the question side, as from a file manager (file dialogs can't be
-    ''' answered, and Mono's clipboard gives no image back).
+    ''' Drops the picture file (or another file) on the question side (or side), as from a file
+    ''' manager (file dialogs can only be cancelled, and Mono's clipboard gives no image back).
     ''' </summary>
-    Private Sub DropPicture(ByVal ed As frmEditNote)
-        Dim file As String = Path.Combine(dir, "pic.png")
+    Private Sub DropPicture(ByVal ed As frmEditNote, Optional ByVal file As String = Nothing, Optional ByVal side As String = "panQuestion")
+        If file Is Nothing Then file = Path.Combine(dir, "pic.png")
         If Not IO.File.Exists(file) Then pic.Save(file)
         Dim drop As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-        GetType(frmEditNote).GetMethod("panQuestion_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ed, New Object() {ed.panQuestion, drop})
+        GetType(frmEditNote).GetMethod(side & "_DragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ed, New Object() {Nothing, drop})
     End Sub
 
     ''' <summary>Adds a question with one answer and the dropped picture.</summary>
@@ -77,6 +77,13 @@ Public Class NoteFilesTest
 
         DirectCast(ed.listAnswers.flpListBox.Controls(0), ctrlMultiAnswersItem).chkRight.Checked = True
         DropPicture(ed)
+        ' a dropped file that is no picture is refused on either side, and the picture stays
+        Dim text As String = Path.Combine(dir, "note.txt")
+        IO.File.WriteAllText(text, "글")
+        DropPicture(ed, text)
+        DropPicture(ed, text, "panAnswer")
+        Assert.Equal({"올바르지 않은 그림 파일입니다.", "올바르지 않은 그림 파일입니다."}, Messages.Skip(Messages.Count - 2))
+        AssertIsPic(ed.picQuestion.Image)
         ed.btnAdd.PerformClick()
         Assert.Equal(1, ed.lstQuestion.Items.Count)
         Assert.Equal("", ed.txtQuestion.Text)
@@ -116,6 +123,9 @@ Public Class NoteFilesTest
         AddCard(ed, "pear", "배")
         ed.lstQuestion.Items(1).Checked = True
         ed.btnDelete.PerformClick()
+        ' closing with "save" and a cancelled save dialog keeps the new note open
+        ed.btnClose.PerformClick()
+        Assert.True(ed.Visible)
         ' the file the save dialog would give
         Dim file As String = Path.Combine(dir, "words.dnt")
         ed.newMode = False

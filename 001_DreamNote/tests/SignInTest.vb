@@ -41,7 +41,7 @@ Public Class SignInTest
     End Sub
 
     <Fact>
-    Public Sub EmptyFieldsAndWrongPasswordAreRefused()
+    Public Sub EmptyFieldsWrongPasswordAndServerErrorAreRefusedButSymbolsPass()
         AnswerMessages(DialogResult.OK)
         Dim main As frmmain = ShowMain()
         SignIn(main, "", "dream1234")
@@ -50,6 +50,16 @@ Public Class SignInTest
         Assert.Equal({"이메일을 입력해 주세요.", "암호를 입력해 주세요.", "이메일 혹은 암호가 잘못되었습니다."}, Messages)
         Assert.True(main.panLogin.Visible)
         Assert.False(main.panUserInfo.Visible)
+
+        ' an HTTP error from the service is reported, and the program goes on
+        Assert.Equal("ok", Stub("fail?path=/win/login_proc.php"))
+        SignIn(main, "student@example.com", "dream1234")
+        Assert.StartsWith("서버에 연결할 수 없습니다.", Messages.Last)
+        Assert.True(main.panLogin.Visible)
+        ' "+", "&", "=" and "%" reach the service as typed
+        SignIn(main, "guest+1@example.com", "a&b=c+d%25e")
+        Assert.True(main.panUserInfo.Visible)
+        Assert.Equal("손님", main.labNickname.Text)
     End Sub
 
     <Fact>

@@ -10,7 +10,7 @@ Module TestKit
     Private answer As DialogResult = DialogResult.OK
     Private boxTimer As Timer
 
-    ''' <summary>Every message box that opens from now on is answered with result.</summary>
+    ''' <summary>Every message box that opens from now on is answered with result; a file dialog is cancelled.</summary>
     Public Sub AnswerMessages(ByVal result As DialogResult)
         answer = result
         If boxTimer IsNot Nothing Then Exit Sub
@@ -24,6 +24,9 @@ Module TestKit
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = answer
+                f.Close()
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                f.DialogResult = DialogResult.Cancel
                 f.Close()
             End If
         Next

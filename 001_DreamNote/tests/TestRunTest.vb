@@ -133,12 +133,30 @@ Public Class TestRunTest
         AnswerMessages(DialogResult.Yes)
         Dim choices As String = Group("multiple", "q", "", "*1", "2", "*3")
         Dim written As String = Group("blank", "q", "", "Red", "Blue")
-        Dim test As frmTest = StartMixTest(choices, choices, choices, written, written)
+        ' ten choices: the tenth has the key Q, the next letter W has no choice
+        Dim ten As String = Group("multiple", "q", "", "1", "2", "3", "4", "5", "6", "7", "8", "9", "*10")
+        ' an empty element (<text />) before the answer's items
+        Dim empty As String = "<group type=""blank""><question><text>q</text></question><answer><description><text /></description><item><text>Red</text></item></answer></group>"
+        Dim test As frmTest = StartMixTest(choices, choices, choices, written, written, ten, empty)
         Assert.Equal("right", Grade(test, "1", "3"))
         Assert.Equal("wrong", Grade(test, "1"))
         Assert.Equal("wrong", Grade(test, "1", "2", "3"))
         Assert.Equal("right", Grade(test, " blue", "RED "))
         Assert.Equal("skip", Grade(test, "red", ""))
+        Raise(test, "OnKeyDown", New KeyEventArgs(Keys.W))
+        Raise(test, "OnKeyDown", New KeyEventArgs(Keys.Q))
+        Assert.Equal("right", Grade(test))
+        Assert.Equal("right", Grade(test, "red"))
+
+        ' a choice row removed from the middle: the row added next is the one removed by its index
+        Dim list As New ctrlMultiChoices
+        For Each t As String In {"a", "b", "c", "d"}
+            list.AddSelection(t, t, False)
+        Next
+        list.Remove(0)
+        list.AddSelection("e", "e", False)
+        list.Remove(3)
+        Assert.Equal({"b", "c", "d"}, Enumerable.Range(0, list.Count).Select(Function(i) list.ItemAt(i)))
     End Sub
 
     <Fact>

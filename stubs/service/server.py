@@ -15,6 +15,8 @@ seeded again at start and by /stub/reset.
 Settings (environment): STUB_STATE (default /tmp/dreamnote-stub), STUB_CERT, STUB_KEY,
 STUB_HTTP_PORT (80), STUB_HTTPS_PORT (40000), STUB_CURRENT_VERSION (1.11),
 STUB_DOWNLOAD_FILE (file served at /download/DreamNote.exe; /stub/version can set it too).
+A test's own /stub/fail?path=P&seconds=N makes the next request to P wait N seconds and then
+answer HTTP 500, so the client's error paths can be run.
 """
 import datetime
 import html
@@ -54,7 +56,7 @@ def reset():
         accounts={a["id"].lower(): dict(a, paid=[], counts={}, hash="") for a in seed["accounts"]},
         groups=seed["groups"], servers=seed["servers"], limits=seed["limits"],
         clouds={c["hash"]: dict(c) for c in seed["clouds"]}, notices=seed["notices"],
-        notes={}, sessions={}, last=None, tokens={},
+        notes={}, sessions={}, last=None, tokens={}, fail={},
         version=os.environ.get("STUB_CURRENT_VERSION", "1.11"), vermode="update",
         download=os.environ.get("STUB_DOWNLOAD_FILE", ""))
     for n in seed["notes"]:
@@ -438,6 +440,9 @@ def stub(h, q, name):
     if name == "reset":
         reset()
         return "ok"
+    if name == "fail":
+        S["fail"][q.get("path", "")] = float(q.get("seconds") or 0)
+        return "ok"
     if name == "version":
         if not ver(q.get("ver")):
             return "error|ver"
@@ -507,6 +512,12 @@ class Handler(BaseHTTPRequestHandler):
         if "application/x-www-form-urlencoded" in self.headers.get("Content-Type", ""):
             q.update(parse_qsl(body.decode("utf-8", "replace"), keep_blank_values=True))
         self.cookies = []
+        with lock:
+            wait = S["fail"].pop(url.path, None)
+        if wait is not None:
+            time.sleep(wait)
+            self.send_error(500)
+            return
         with lock:
             status, headers, data = self.route(url.path, q, body)
         self.send_response(status)
