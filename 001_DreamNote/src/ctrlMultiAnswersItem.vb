@@ -12,10 +12,8 @@ Public Class ctrlMultiAnswersItem
     End Property
 
     Private Sub SetToolTips_(ByVal oX As Control, ByVal sMemo As String, ByVal sTitle As String)
-        ' A new ToolTip is created per call; Load calls this once per item. It belongs to
-        ' components, so the item's Dispose releases it.
-        If components Is Nothing Then components = New System.ComponentModel.Container()
-        Dim tip As New ToolTip(components)
+        ' A new ToolTip is created per call; Load calls this once per item.
+        Dim tip As New ToolTip()
 
         tip.ToolTipTitle = sTitle
         tip.ShowAlways = True
