@@ -17,38 +17,36 @@ Partial Public Class frmAbout
     '창 이동
     Private Sub MoveForm()
         modResize.ReleaseCapture()
-        ' 161 is WM_NCLBUTTONDOWN and 2 is HTCAPTION, so the window treats the press as one on its
-        ' caption and runs its own drag loop. Capture is released first so the clicked control
-        ' does not keep the mouse.
-        modResize.SendMessage(Me.Handle, 161, 2, 0)
+        ' The window treats the press as one on its caption and runs its own drag loop. Capture is
+        ' released first so the clicked control does not keep the mouse.
+        modResize.SendMessage(Me.Handle, modResize.WM_NCLBUTTONDOWN, modResize.HT_CAPTION, 0)
     End Sub
 
     '창 크기조절
     Private Sub ResizeForm(ByVal direction As modResize.ResizeDirection)
-        ' -1 marks a direction with no mapping, and then no message is sent. 10 to 17 are the
-        ' border hit-test codes; for example, 17 drags the bottom-right corner.
+        ' -1 marks a direction with no mapping, and then no message is sent.
         Dim param As Integer = -1
         Select Case direction
             Case ResizeDirection.Left
-                param = 10
+                param = modResize.HTLEFT
             Case ResizeDirection.Right
-                param = 11
+                param = modResize.HTRIGHT
             Case ResizeDirection.Bottom
-                param = 15
+                param = modResize.HTBOTTOM
             Case ResizeDirection.Bottom_Left
-                param = 16
+                param = modResize.HTBOTTOMLEFT
             Case ResizeDirection.Bottom_Right
-                param = 17
+                param = modResize.HTBOTTOMRIGHT
             Case ResizeDirection.Top
-                param = 12
+                param = modResize.HTTOP
             Case ResizeDirection.Top_Left
-                param = 13
+                param = modResize.HTTOPLEFT
             Case ResizeDirection.Top_Rigth
-                param = 14
+                param = modResize.HTTOPRIGHT
         End Select
         If param <> -1 Then
             modResize.ReleaseCapture()
-            modResize.SendMessage(Me.Handle, 161, param, 0)
+            modResize.SendMessage(Me.Handle, modResize.WM_NCLBUTTONDOWN, param, 0)
         End If
     End Sub
 

@@ -418,10 +418,9 @@ Partial Public Class frmEditNote
 
     Private Sub MoveForm()
         ReleaseCapture()
-        ' &HA1 is WM_NCLBUTTONDOWN and 2 is HTCAPTION. Once mouse capture is released, Windows
-        ' runs its own move loop as if the title bar had been dragged, which a frameless form
-        ' lacks.
-        SendMessage(Handle, &HA1, 2, 0)
+        ' Once mouse capture is released, Windows runs its own move loop as if the title bar had
+        ' been dragged, which a frameless form lacks.
+        SendMessage(Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     ''' <summary>
@@ -434,21 +433,21 @@ Partial Public Class frmEditNote
 
         Select Case direction
             Case ResizeDirection.Left
-                ht = 10
+                ht = HTLEFT
             Case ResizeDirection.TopLeft
-                ht = 13
+                ht = HTTOPLEFT
             Case ResizeDirection.Top
-                ht = 12
+                ht = HTTOP
             Case ResizeDirection.TopRight
-                ht = 14
+                ht = HTTOPRIGHT
             Case ResizeDirection.Right
-                ht = 11
+                ht = HTRIGHT
             Case ResizeDirection.BottomRight
-                ht = 17
+                ht = HTBOTTOMRIGHT
             Case ResizeDirection.Bottom
-                ht = 15
+                ht = HTBOTTOM
             Case ResizeDirection.BottomLeft
-                ht = 16
+                ht = HTBOTTOMLEFT
         End Select
 
         If ht = -1 Then
@@ -456,7 +455,7 @@ Partial Public Class frmEditNote
         End If
 
         ReleaseCapture()
-        SendMessage(Me.Handle, &HA1, ht, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, ht, 0)
     End Sub
 
     Private Sub frmEditNote_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
@@ -472,23 +471,23 @@ Partial Public Class frmEditNote
 
     Private Sub frmEditNote_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
 
-        ' Corners are tested before edges, so a point inside both 6-pixel bands, e.g. (2, 3),
+        ' Corners are tested before edges, so a point inside both BorderWidth bands, e.g. (2, 3),
         ' resizes diagonally instead of only to the left.
-        If e.Location.X < 6 And e.Location.Y < 6 Then
+        If e.Location.X < BorderWidth And e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.TopLeft
-        ElseIf e.Location.X < 6 And e.Location.Y > Me.Height - 6 Then
+        ElseIf e.Location.X < BorderWidth And e.Location.Y > Me.Height - BorderWidth Then
             resizeDir = ResizeDirection.BottomLeft
-        ElseIf e.Location.X > Me.Width - 6 And e.Location.Y > Me.Height - 6 Then
+        ElseIf e.Location.X > Me.Width - BorderWidth And e.Location.Y > Me.Height - BorderWidth Then
             resizeDir = ResizeDirection.BottomRight
-        ElseIf e.Location.X > Me.Width - 6 And e.Location.Y < 6 Then
+        ElseIf e.Location.X > Me.Width - BorderWidth And e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.TopRight
-        ElseIf e.Location.X < 6 Then
+        ElseIf e.Location.X < BorderWidth Then
             resizeDir = ResizeDirection.Left
-        ElseIf e.Location.X > Me.Width - 6 Then
+        ElseIf e.Location.X > Me.Width - BorderWidth Then
             resizeDir = ResizeDirection.Right
-        ElseIf e.Location.Y < 6 Then
+        ElseIf e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.Top
-        ElseIf e.Location.Y > Me.Height - 6 Then
+        ElseIf e.Location.Y > Me.Height - BorderWidth Then
             resizeDir = ResizeDirection.Bottom
         Else
             resizeDir = ResizeDirection.None

@@ -60,9 +60,9 @@ Public Class frmOpenNote
 #Region "전체화면 및 크기조절"
     Private Sub MoveForm()
         ReleaseCapture()
-        ' &HA1 is WM_NCLBUTTONDOWN and 2 is HTCAPTION. Mouse capture is released first so Windows
-        ' drags the borderless window as if its caption were pressed.
-        SendMessage(Me.Handle, &HA1, 2, 0&)
+        ' Mouse capture is released first so Windows drags the borderless window as if its
+        ' caption were pressed.
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0&)
     End Sub
     Private Sub ResizeForm(ByVal direction As DreamNote.ResizeDirection)
         Dim ht As Integer = -1
@@ -89,7 +89,7 @@ Public Class frmOpenNote
             ReleaseCapture()
             ' The same non-client click, sent with a border hit-test code, starts a system resize
             ' from that edge.
-            SendMessage(Me.Handle, &HA1, ht, 0&)
+            SendMessage(Me.Handle, WM_NCLBUTTONDOWN, ht, 0&)
         End If
     End Sub
 #End Region

@@ -21,7 +21,7 @@ Public Class frmReport
         modResize.ReleaseCapture()
         ' Capture is released and the message is sent so the system runs the drag itself, and no
         ' mouse tracking is needed here.
-        modResize.SendMessage(Me.Handle, 161, 2, 0)
+        modResize.SendMessage(Me.Handle, modResize.WM_NCLBUTTONDOWN, modResize.HT_CAPTION, 0)
     End Sub
 
     ''' <summary>
@@ -33,26 +33,26 @@ Public Class frmReport
 
         Select Case direction
             Case modResize.ResizeDirection.Left
-                intDir = 10
+                intDir = modResize.HTLEFT
             Case modResize.ResizeDirection.TopLeft
-                intDir = 13
+                intDir = modResize.HTTOPLEFT
             Case modResize.ResizeDirection.Top
-                intDir = 12
+                intDir = modResize.HTTOP
             Case modResize.ResizeDirection.TopRight
-                intDir = 14
+                intDir = modResize.HTTOPRIGHT
             Case modResize.ResizeDirection.Right
-                intDir = 11
+                intDir = modResize.HTRIGHT
             Case modResize.ResizeDirection.BottomRight
-                intDir = 17
+                intDir = modResize.HTBOTTOMRIGHT
             Case modResize.ResizeDirection.Bottom
-                intDir = 15
+                intDir = modResize.HTBOTTOM
             Case modResize.ResizeDirection.BottomLeft
-                intDir = 16
+                intDir = modResize.HTBOTTOMLEFT
         End Select
 
         If intDir <> -1 Then
             modResize.ReleaseCapture()
-            modResize.SendMessage(Me.Handle, 161, intDir, 0)
+            modResize.SendMessage(Me.Handle, modResize.WM_NCLBUTTONDOWN, intDir, 0)
         End If
     End Sub
 

@@ -48,7 +48,7 @@ Public Class frmTest
         ReleaseCapture()
         ' The window has no border. Sending WM_NCLBUTTONDOWN with the caption hit code lets
         ' Windows run the normal drag-move.
-        SendMessage(Me.Handle, &HA1, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     ''' <summary>
@@ -59,26 +59,26 @@ Public Class frmTest
         Dim dir As Integer = -1
         Select Case direction
             Case ResizeDirection.TopLeft
-                dir = 13
+                dir = HTTOPLEFT
             Case ResizeDirection.Top
-                dir = 12
+                dir = HTTOP
             Case ResizeDirection.TopRight
-                dir = 14
+                dir = HTTOPRIGHT
             Case ResizeDirection.Left
-                dir = 10
+                dir = HTLEFT
             Case ResizeDirection.Right
-                dir = 11
+                dir = HTRIGHT
             Case ResizeDirection.BottomLeft
-                dir = 16
+                dir = HTBOTTOMLEFT
             Case ResizeDirection.Bottom
-                dir = 15
+                dir = HTBOTTOM
             Case ResizeDirection.BottomRight
-                dir = 17
+                dir = HTBOTTOMRIGHT
         End Select
 
         If dir <> -1 Then
             ReleaseCapture()
-            SendMessage(Me.Handle, &HA1, dir, 0)
+            SendMessage(Me.Handle, WM_NCLBUTTONDOWN, dir, 0)
         End If
     End Sub
 
@@ -109,7 +109,7 @@ Public Class frmTest
     ''' These codes line up one-for-one with the letter entries of _keyList, starting at its tenth
     ''' entry.
     ''' </summary>
-    Private _keyCodeList As Integer() = {81, 87, 69, 82, 84, 89, 85, 73, 79, 80, 65, 83, 68, 70, 71, 72, 74, 75, 76}
+    Private _keyCodeList As Integer() = {Keys.Q, Keys.W, Keys.E, Keys.R, Keys.T, Keys.Y, Keys.U, Keys.I, Keys.O, Keys.P, Keys.A, Keys.S, Keys.D, Keys.F, Keys.G, Keys.H, Keys.J, Keys.K, Keys.L}
 
 #Region "common"
     Public imgQuestion As Image
@@ -220,10 +220,10 @@ Public Class frmTest
                     Dim j As Integer
                     For i = 0 To listSelections.Count - 1
                         If i < 9 Then
-                            ' The first nine choices toggle with 1 to 9 on the top row (codes 49
-                            ' onward) or the number pad (97 onward). In card mode one press also
+                            ' The first nine choices toggle with 1 to 9 on the top row (from Keys.D1)
+                            ' or the number pad (from Keys.NumPad1). In card mode one press also
                             ' submits.
-                            If thisKey = 49 + i Or thisKey = 97 + i Then
+                            If thisKey = Keys.D1 + i Or thisKey = Keys.NumPad1 + i Then
                                 If listSelections.ItemSelectedAt(i) Then listSelections.ItemSetSelect(i, False) Else listSelections.ItemSetSelect(i, True)
                                 If NOTE_type = "card" Then btnCommand.PerformClick()
                                 e.Handled = True
@@ -292,22 +292,22 @@ Public Class frmTest
     End Sub
 
     Private Sub frmTest_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
-        ' Corners are checked before edges, so the 6 px bands near a corner resize both ways.
-        If e.Location.X < 6 And e.Location.Y < 6 Then
+        ' Corners are checked before edges, so the BorderWidth bands near a corner resize both ways.
+        If e.Location.X < BorderWidth And e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.TopLeft
-        ElseIf e.Location.X < 6 And e.Location.Y > Height - 6 Then
+        ElseIf e.Location.X < BorderWidth And e.Location.Y > Height - BorderWidth Then
             resizeDir = ResizeDirection.BottomLeft
-        ElseIf e.Location.X > Width - 6 And e.Location.Y > Height - 6 Then
+        ElseIf e.Location.X > Width - BorderWidth And e.Location.Y > Height - BorderWidth Then
             resizeDir = ResizeDirection.BottomRight
-        ElseIf e.Location.X > Width - 6 And e.Location.Y < 6 Then
+        ElseIf e.Location.X > Width - BorderWidth And e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.TopRight
-        ElseIf e.Location.X < 6 Then
+        ElseIf e.Location.X < BorderWidth Then
             resizeDir = ResizeDirection.Left
-        ElseIf e.Location.X > Width - 6 Then
+        ElseIf e.Location.X > Width - BorderWidth Then
             resizeDir = ResizeDirection.Right
-        ElseIf e.Location.Y < 6 Then
+        ElseIf e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.Top
-        ElseIf e.Location.Y > Height - 6 Then
+        ElseIf e.Location.Y > Height - BorderWidth Then
             resizeDir = ResizeDirection.Bottom
         Else
             resizeDir = ResizeDirection.None
