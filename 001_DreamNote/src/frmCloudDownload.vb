@@ -202,14 +202,14 @@ Public Class frmCloudDownload
         On Error Resume Next
         Dim per As Double
 
-        Dim nowRecv As Double = Double.Parse(e.BytesReceived.ToString)
+        Dim nowRecv As Double = e.BytesReceived
         ' Zero covers a missing Content-Length as well as files under 1 MB, so both show a marquee
         ' and a received-KB count only.
         If nowFileSize <= 0 Then
             pbarThis.Style = ProgressBarStyle.Marquee
             labThis.Text = "현재 파일 (" & Int(nowRecv / 1024) & "KB/크기 알 수 없음)"
         Else
-            Dim totalSize As Double = Double.Parse(e.TotalBytesToReceive.ToString)
+            Dim totalSize As Double = e.TotalBytesToReceive
             ' For example, 512 KB received of 2048 KB gives 25.
             per = (nowRecv / totalSize) * 100
             pbarThis.Value = Int(per)

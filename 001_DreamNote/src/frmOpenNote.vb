@@ -47,7 +47,7 @@ Public Class frmOpenNote
         ElseIf msg.WParam.ToInt32 = CInt(Keys.Escape) AndAlso (panQuestion.Visible Or panUpload.Visible) Then
             panQuestion.Visible = False
             ' Only the upload panel moved the form right, so only its closing moves it back.
-            If panUpload.Visible Then Me.Left -= Int(92)
+            If panUpload.Visible Then Me.Left -= 92
             panUpload.Visible = False
             Me.Width = 900
             Me.Invalidate()
@@ -804,7 +804,7 @@ Public Class frmOpenNote
         End If
         NET_setinfo("request=stat_count_test_card")
         ' Index 0 means 2 choices, so index 3 gives 5.
-        NOTE_card_multiple_count = Int(cboMultipleNumber.SelectedIndex + 2)
+        NOTE_card_multiple_count = cboMultipleNumber.SelectedIndex + 2
         Dim qCount As Integer = 0
         For i = 0 To lvlist.Items.Count - 1
             qCount += Int(lvlist.Items(i).SubItems(1).Text)
@@ -1017,7 +1017,7 @@ Public Class frmOpenNote
         ElseIf openUrl.StartsWith("dreamnote://cloud/upload/") Then
             ' The form is narrowed to 716 and moved right by half the 184 lost, so it stays
             ' centred; it moves only when the panel opens, and every close path reverses this.
-            If Not panUpload.Visible Then Me.Left += Int(92)
+            If Not panUpload.Visible Then Me.Left += 92
             panUpload.Visible = True
             Me.Width = 716
             Me.Invalidate()
@@ -1034,7 +1034,7 @@ Public Class frmOpenNote
             uploadType = "shared"
             e.Cancel = True
         ElseIf openUrl.StartsWith("dreamnote://cloud/privateupload/") Then
-            If Not panUpload.Visible Then Me.Left += Int(92)
+            If Not panUpload.Visible Then Me.Left += 92
             panUpload.Visible = True
             Me.Width = 716
             Me.Invalidate()
@@ -1065,7 +1065,7 @@ Public Class frmOpenNote
     Private Sub btnCloseUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCloseUpload.Click
         panUpload.Visible = False
         Me.Width = 900
-        Me.Left -= Int(92)
+        Me.Left -= 92
         Me.Invalidate()
     End Sub
 
@@ -1092,7 +1092,7 @@ Public Class frmOpenNote
             wb.Refresh()
             panUpload.Visible = False
             Me.Width = 900
-            Me.Left -= Int(92)
+            Me.Left -= 92
             Me.Invalidate()
         Catch exc As Net.WebException
             MsgBox("업로드에 오류가 발생하였습니다." & vbNewLine & exc.Message, MsgBoxStyle.Critical, "업로드 오류")

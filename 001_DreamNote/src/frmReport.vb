@@ -879,10 +879,9 @@ Public Class frmReport
     End Sub
 
     Private Sub frmReport_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim g As Graphics = e.Graphics
         ' The form has no system border, so a 1-pixel frame is drawn here. Resize invalidates the
         ' form so the frame is redrawn at the new size.
-        ControlPaint.DrawBorder(g, New Rectangle(0, 0, Me.Width, Me.Height), Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid)
+        ControlPaint.DrawBorder(e.Graphics, New Rectangle(0, 0, Me.Width, Me.Height), Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid, Color.DimGray, 1, ButtonBorderStyle.Solid)
     End Sub
 
     Private Sub labTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles labTitle.Click

@@ -161,8 +161,7 @@ Public Class frmTest
         Else
             ' The raw WParam is compared rather than keyData, so Enter with Shift or Alt also
             ' counts. Ctrl+Enter is caught just above and always submits.
-            Dim mKey As System.IntPtr = msg.WParam
-            If mKey.ToInt32 = Keys.Enter Then
+            If msg.WParam.ToInt32 = Keys.Enter Then
                 ' Enter submits choice and card items at once. For subjective items it first walks
                 ' focus through the answer boxes and submits only from the last one. Once graded,
                 ' Enter presses whichever mark button holds focus, and falls back to the right

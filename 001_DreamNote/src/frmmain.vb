@@ -498,8 +498,8 @@ Public Class frmmain
 
     Private Sub downloadClient_ProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs)
         On Error Resume Next
-        Dim bytesIn As Double = Double.Parse(e.BytesReceived.ToString())
-        Dim totalBytes As Double = Double.Parse(e.TotalBytesToReceive.ToString())
+        Dim bytesIn As Double = e.BytesReceived
+        Dim totalBytes As Double = e.TotalBytesToReceive
         Dim percentage As Double = bytesIn / totalBytes * 100
     End Sub
 

@@ -44,7 +44,7 @@ namespace updater
                 MessageBox.Show("필요한 정보가 누락되어 있습니다.", "정보 오류", MessageBoxButtons.OK, MessageBoxIcon.Error);
                 ProjectData.EndApp();
             }
-            thelabel.Text = theTEXT.ToString();
+            thelabel.Text = theTEXT;
             MessageBox.Show(theMSG, "메세지", MessageBoxButtons.OK, MessageBoxIcon.Information);
             startDownload();
         }
@@ -107,9 +107,9 @@ namespace updater
                 {
                     string[] spt = iteminSplit.Split('=');
 
-                    if (spt[0].ToString().Trim().ToUpper() == prefName.ToString().Trim().ToUpper())
+                    if (spt[0].Trim().ToUpper() == prefName.ToString().Trim().ToUpper())
                     {
-                        tempVal = spt[1].ToString().Trim().TrimStart().TrimEnd();
+                        tempVal = spt[1].Trim().TrimStart().TrimEnd();
                         break;
                     }
                     else
