@@ -505,10 +505,10 @@ Partial Public Class frmEditNote
 
     Private Sub closeProcedure()
 
-        Dim result As MsgBoxResult = MsgBox("노트 내용을 저장하시겠습니까?", MsgBoxStyle.Question + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel, "노트 편집기 종료")
-        '반품이 YES = 저장 후 종료
-        '반품이 NO = 저장 하지 않고 종료
-        '반품이 CANCEL = 취소; 닫기 rollback (Msgbox)
+        Dim result As MsgBoxResult = MsgBox("노트 내용을 저장하시겠습니까?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, "노트 편집기 종료")
+        '반환값이 YES = 저장 후 종료
+        '반환값이 NO = 저장 하지 않고 종료
+        '반환값이 CANCEL = 취소; 닫기 rollback (Msgbox)
         If result = MsgBoxResult.Yes Then
             ' A title is filled in so the empty-title check in btnSave_Click does not stop the
             ' save before closing.
