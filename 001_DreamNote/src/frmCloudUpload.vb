@@ -103,10 +103,10 @@ Public Class frmCloudUpload
 
                 ElseIf sTokens(0) = "success" Then
                     ' 받아온 토큰을 이용하여 업로드 url 생성
-                    Dim sRequestId As String = sTokens(2)
+                    Dim sUploadUrl As String = sTokens(2)
                     Dim sToken As String = sTokens(1)
 
-                    Dim sFinalUrl As String = sRequestId & "?token=" & sToken
+                    Dim sFinalUrl As String = sUploadUrl & "?token=" & sToken
                     ' getRequestUpload later splits this string on "&" and then "=", and unescapes
                     ' each value, so the title is escaped here: "&" and "=" in it are kept. It is
                     ' kept in a field because that method runs later on another thread.

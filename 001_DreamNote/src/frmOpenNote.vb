@@ -7,7 +7,7 @@ Imports System.Text
 Imports System.Web
 Public Class frmOpenNote
     Inherits System.Windows.Forms.Form
-    Private _cc As Integer = 0
+    Private openHashCount As Integer = 0
 
     Private Declare Function InternetSetCookie Lib "wininet.dll" Alias "InternetSetCookieA" (ByVal lpszUrlName As String, ByVal lpszCookieName As String, ByVal lpszCookieData As String) As Boolean
 
@@ -647,13 +647,13 @@ Public Class frmOpenNote
 
         '무작위 배열할 경우
         If chkRandomize.Checked Then
-            Dim remain As New Random
+            Dim ran As New Random
             Dim foo, bar As Integer
             ' Each pass swaps every position i with a random position; Next's upper bound is
             ' exclusive, so foo stays in 0 to count-1.
             For fz = 0 To 1 '2번 뒤적거리면 되겠지
                 For i = 0 To NOTE_list_count - 1
-                    foo = remain.Next(0, NOTE_list_count)
+                    foo = ran.Next(0, NOTE_list_count)
                     bar = NOTE_order(foo)
                     NOTE_order(foo) = NOTE_order(i)
                     NOTE_order(i) = bar
@@ -971,8 +971,8 @@ Public Class frmOpenNote
     Private Sub wb_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles wb.Navigating
         Dim openUrl As String = e.Url.AbsoluteUri
         If openUrl.StartsWith("dreamnote://cloud/openhash/") Then
-            _cc += 1
-            If _cc = 2 Then _cc = 2
+            openHashCount += 1
+            If openHashCount = 2 Then openHashCount = 2
 
             Dim spliR() As String = Split(openUrl.Substring(27), ",")
             If Enumerable.Any(Enumerable.OfType(Of frmCloudDownload)(Application.OpenForms)) Then
