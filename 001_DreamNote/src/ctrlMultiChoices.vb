@@ -100,8 +100,8 @@ Public Class ctrlMultiChoices
     End Sub
     Public Sub AddSelection(ByVal num As String, ByVal text As String, ByVal right As Boolean)
         Me.SuspendLayout()
-        Dim ntvChoicesItem As New ctrlMultiChoicesItem
-        With ntvChoicesItem
+        Dim item As New ctrlMultiChoicesItem
+        With item
             ' The name is the key that Remove(name) and itemClicked look up, so no two rows share one.
             .Name = "item" & Guid.NewGuid().ToString("N")
             ' Under Mono a row first laid out at its designer width keeps that taller height, and
@@ -121,9 +121,9 @@ Public Class ctrlMultiChoices
         End With
         ' Both the label and the panel behind it take clicks, because the label may cover only
         ' part of the row.
-        AddHandler ntvChoicesItem.labText.Click, AddressOf itemClicked
-        AddHandler ntvChoicesItem.panFlowable.Click, AddressOf itemClicked
-        flpListBox.Controls.Add(ntvChoicesItem)
+        AddHandler item.labText.Click, AddressOf itemClicked
+        AddHandler item.panFlowable.Click, AddressOf itemClicked
+        flpListBox.Controls.Add(item)
         Me.SetupAnchors()
         flpListBox.Refresh()
         Me.ResumeLayout()

@@ -26,7 +26,7 @@ Partial Public Class frmEditNote
                 Exit Sub
             End If
         End If
-        Dim oNode, pNode, qNode, rNode, zNode, yNode, Writer As XmlElement
+        Dim oNode, pNode, qNode, rNode, zNode, yNode, textNode As XmlElement
         If testType = "card" Then
             If listAnswers.ItemAt(0) = "" Then
                 MsgBox("정답이 입력되어야 합니다.", MsgBoxStyle.Exclamation, "항목 오류")
@@ -58,9 +58,9 @@ Partial Public Class frmEditNote
 
         ' 문제 정의
         qNode = NOTE.CreateElement("question")
-        Writer = NOTE.CreateElement("text")
-        Writer.InnerText = txtQuestion.Text
-        qNode.AppendChild(Writer)
+        textNode = NOTE.CreateElement("text")
+        textNode.InnerText = txtQuestion.Text
+        qNode.AppendChild(textNode)
         If picQuestion.Image IsNot Nothing Then
             ' An empty Tag means this image has not been stored yet. An image that already has a
             ' tag is referenced again without writing a second file.
@@ -87,10 +87,10 @@ Partial Public Class frmEditNote
             ' 객관식 답 아이템
             yNode = NOTE.CreateElement("item")
             ' 텍스트
-            Writer = NOTE.CreateElement("text")
+            textNode = NOTE.CreateElement("text")
             ' A card keeps only its first answer, with no "right" attribute.
-            Writer.InnerText = listAnswers.ItemAt(0)
-            yNode.AppendChild(Writer)
+            textNode.InnerText = listAnswers.ItemAt(0)
+            yNode.AppendChild(textNode)
             pNode.AppendChild(yNode)
 
         Else
@@ -102,18 +102,18 @@ Partial Public Class frmEditNote
                 ' only for checked entries.
                 If btnToMultiple.Tag = 1 And listAnswers.ItemCheckedAt(i) Then yNode.SetAttribute("right", "true")
                 ' 텍스트
-                Writer = NOTE.CreateElement("text")
+                textNode = NOTE.CreateElement("text")
                 If listAnswers.ItemAt(i) = "" Then
                     If chkAutoMultipleNum.Checked Then
-                        Writer.InnerText = (i + 1).ToString
+                        textNode.InnerText = (i + 1).ToString
                     Else
                         MsgBox("정답 목록에는 빈 칸이 없어야 합니다." & vbCrLf & "혹은 [자동 객관식 번호 입력] 설정으로 자동으로 숫자가 채워지게 할 수 있습니다.", MsgBoxStyle.Exclamation, "항목 오류")
                         Exit Sub
                     End If
                 Else
-                    Writer.InnerText = listAnswers.ItemAt(i)
+                    textNode.InnerText = listAnswers.ItemAt(i)
                 End If
-                yNode.AppendChild(Writer)
+                yNode.AppendChild(textNode)
                 pNode.AppendChild(yNode)
             Next
 
@@ -122,9 +122,9 @@ Partial Public Class frmEditNote
         ' 중계 글자 정의
         rNode = NOTE.CreateElement("description")
         ' 텍스트
-        Writer = NOTE.CreateElement("text")
-        Writer.InnerText = txtDesc.Text
-        rNode.AppendChild(Writer)
+        textNode = NOTE.CreateElement("text")
+        textNode.InnerText = txtDesc.Text
+        rNode.AppendChild(textNode)
         If picAnswer.Image IsNot Nothing Then
             If picAnswer.Tag = "" Then
                 NOTE_images_tag(NOTE_images_count) = "image" & GetNewTag(12)
@@ -394,16 +394,16 @@ Partial Public Class frmEditNote
                                         ' ver0.1 - Redefined
                                         Dim ssReader As XmlReader = sReader.ReadSubtree
                                         ssReader.MoveToElement()
-                                        Dim imgServ As String = ""
+                                        Dim imageNodeName As String = ""
                                         Dim imgData As String = ""
                                         Do While (ssReader.Read())
                                             Select Case ssReader.NodeType
                                                 Case XmlNodeType.Element
-                                                    imgServ = ssReader.Name
+                                                    imageNodeName = ssReader.Name
                                                 Case XmlNodeType.Text
-                                                    If imgServ = "tag" Then
+                                                    If imageNodeName = "tag" Then
                                                         NOTE_images_tag((NOTE_images_count - 1)) = ssReader.Value
-                                                    ElseIf imgServ = "data" Then
+                                                    ElseIf imageNodeName = "data" Then
                                                         imgData = ssReader.Value
                                                     End If
                                             End Select
