@@ -9,7 +9,7 @@ $STUB_STATE/cloudfiles.
 
 Listens on 127.0.0.1 port 80 (http) and 40000 (https, certificate from $STUB_CERT/$STUB_KEY,
 made by setup.sh) and answers the same paths on every host (the Host header is ignored).
-Written from the client's callers (design.md section 2); state lives in memory and is
+Written from the client's callers; state lives in memory and is
 seeded again at start and by /stub/reset.
 
 Settings (environment): STUB_STATE (default /tmp/dreamnote-stub), STUB_CERT, STUB_KEY,
