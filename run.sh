@@ -23,8 +23,8 @@ install() {
 
 build() {
     mkdir -p "$out"
-    dotnet build 001_DreamNote/src/DreamNote.vbproj -o "$out" -nologo -v q
-    dotnet build 002_updater/src/updater.csproj -o "$out" -nologo -v q
+    dotnet build DreamNote/src/DreamNote.vbproj -o "$out" -nologo -v q
+    dotnet build updater/src/updater.csproj -o "$out" -nologo -v q
     gcc -shared -fPIC -o "$out/libuser32.so" stubs/user32/user32.c
     mcs -target:library -out:"$out/mono-webkit.dll" -r:/usr/lib/mono/4.5/Mono.WebBrowser.dll \
         -r:System.Windows.Forms.dll stubs/mono-webkit/WebBrowser.cs
@@ -58,7 +58,7 @@ wait_display() {
 # default form instances
 run_tests() {
     local passed=0 failed=0 dir name dll
-    for proj in 001_DreamNote/tests/DreamNote.Tests.vbproj 002_updater/tests/updater.Tests.csproj; do
+    for proj in DreamNote/tests/DreamNote.Tests.vbproj updater/tests/updater.Tests.csproj; do
         dir=$out/tests/$(basename "$proj" | sed 's/\.[a-z]*proj$//')
         dotnet build "$proj" -o "$dir" -nologo -v q
         # the runner beside the tests too: the program reads template/ beside the running exe
